@@ -1,0 +1,4 @@
+<Global.System.ComponentModel.ToolboxItem(True)> Partial Class MainHeaderControl
+    Inherits MicroFour.StrataFrame.UI.Windows.Forms.StrataUserControlBase
+
+End Class
