@@ -9,6 +9,7 @@ need=()
 command -v mono >/dev/null || need+=(mono-runtime mono-devel libmono-system-windows-forms4.0-cil)
 command -v mariadbd >/dev/null || need+=(mariadb-server)
 command -v Xvfb >/dev/null || need+=(xvfb)
+command -v xdotool >/dev/null || need+=(xdotool)
 if [ ${#need[@]} -gt 0 ]; then
     apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null || exit 1
 fi

@@ -141,7 +141,7 @@ Namespace MicroFour.StrataFrame.Messaging
             ShowInTaskbar = False
             ClientSize = New Size(380 + 120 * CInt(item.MessageWidth), 170 + 90 * CInt(item.MessageHeight))
             Dim picture As New System.Windows.Forms.PictureBox With {.Image = MessagingBasics.LoadMessageIcon(item.MessageIcon), .Location = New Point(12, 12), .Size = New Size(32, 32)}
-            Dim body As New System.Windows.Forms.RichTextBox With {.ReadOnly = True, .BorderStyle = System.Windows.Forms.BorderStyle.None, .BackColor = BackColor, .Location = New Point(56, 12), .Size = New Size(ClientSize.Width - 68, ClientSize.Height - 64), .Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right}
+            Dim body As New System.Windows.Forms.RichTextBox With {.ReadOnly = True, .TabStop = False, .BorderStyle = System.Windows.Forms.BorderStyle.None, .BackColor = BackColor, .Location = New Point(56, 12), .Size = New Size(ClientSize.Width - 68, ClientSize.Height - 64), .Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right}
             Dim content = MessageForm.ReplaceValues(item.Text, item.ReplacementValues)
             If content.StartsWith("{\rtf") Then body.Rtf = content Else body.Text = content
             Dim buttons As New System.Windows.Forms.FlowLayoutPanel With {.FlowDirection = System.Windows.Forms.FlowDirection.RightToLeft, .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 40, .Padding = New System.Windows.Forms.Padding(6)}
@@ -167,6 +167,7 @@ Namespace MicroFour.StrataFrame.Messaging
                                              Close()
                                          End Sub
                 buttons.Controls.Add(button)
+                button.TabIndex = i
                 If i = 0 Then AcceptButton = button
             Next
             Controls.AddRange(New System.Windows.Forms.Control() {picture, body, buttons})
