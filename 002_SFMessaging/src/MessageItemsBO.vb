@@ -100,11 +100,11 @@ Public Class MessageItemsBO
 
     ''' <summary>
     ''' This bracketed column list is spliced into every SELECT built in this class. It must name
-    ''' the same 17 columns, in the same order, as CreateTableSchema and _AllFieldsList.
+    ''' the same 19 columns, in the same order, as CreateTableSchema and _AllFieldsList.
     ''' </summary>
     Protected Overrides ReadOnly Property AllFieldNames() As String
         Get
-            Return "[msg_pk],[msg_prj_pk],[msg_type],[msg_key],[msg_language],[msg_text],[msg_event],[msg_title],[msg_function],[msg_icon],[msg_timeout],[msg_sound],[msg_custombuttons],[msg_width],[msg_height],[msg_created],[msg_modified]"
+            Return "[msg_pk],[msg_prj_pk],[msg_type],[msg_key],[msg_language],[msg_text],[msg_event],[msg_title],[msg_function],[msg_icon],[msg_timeout],[msg_sound],[msg_custombuttons],[msg_width],[msg_height],[msg_created],[msg_modified],[msg_Category],[msg_IsTranslated]"
         End Get
     End Property
 
@@ -140,12 +140,12 @@ Public Class MessageItemsBO
 #Region " Table Schema "
 
     ''' <summary>
-    ''' Dim columns(16) declares indexes 0 to 16, which is 17 columns. The types must agree with the
+    ''' Dim columns(18) declares indexes 0 to 18, which is 19 columns. The types must agree with the
     ''' property getters, which cast each value; for example, msg_type is held as Int32 and cast to
     ''' MessageItemType on read.
     ''' </summary>
     Protected Overrides Function CreateTableSchema() As DataColumn()
-        Dim columns(16) As DataColumn
+        Dim columns(18) As DataColumn
         columns(0) = New DataColumn("msg_pk", GetType(System.Int32))
         columns(1) = New DataColumn("msg_prj_pk", GetType(System.Int32))
         columns(2) = New DataColumn("msg_type", GetType(System.Int32))
@@ -163,6 +163,8 @@ Public Class MessageItemsBO
         columns(14) = New DataColumn("msg_height", GetType(System.Int32))
         columns(15) = New DataColumn("msg_created", GetType(System.DateTime))
         columns(16) = New DataColumn("msg_modified", GetType(System.DateTime))
+        columns(17) = New DataColumn("msg_Category", GetType(System.String))
+        columns(18) = New DataColumn("msg_IsTranslated", GetType(System.Boolean))
 
         Return columns
     End Function
@@ -462,12 +464,38 @@ Public Class MessageItemsBO
         End Set
     End Property
 
+    '''<summary>Category</summary>
+    <BusinessFieldDisplayInEditor(), _
+        DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), _
+        Browsable(False), Description("Category")> _
+       Public Property msg_Category() As String
+        Get
+            Return CType(Me.CurrentRow("msg_Category"), String)
+        End Get
+        Set(ByVal Value As String)
+            Me.CurrentRow("msg_Category") = Value
+        End Set
+    End Property
+
+    '''<summary>Imported From A Translation Package</summary>
+    <BusinessFieldDisplayInEditor(), _
+        DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), _
+        Browsable(False), Description("Translated")> _
+       Public Property msg_IsTranslated() As Boolean
+        Get
+            Return CType(Me.CurrentRow("msg_IsTranslated"), Boolean)
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.CurrentRow("msg_IsTranslated") = Value
+        End Set
+    End Property
+
 #End Region
 
 #Region " Field Names "
 
     ''' <summary>
-    ''' Member values run from 0 to 16 in column order. CUSTOM_FIELD is 17 and has no column.
+    ''' Member values run from 0 to 18 in column order. CUSTOM_FIELD is 19 and has no column.
     ''' Reordering members changes the integers behind FieldToCheck and the enum-based broken-rule
     ''' overloads.
     ''' </summary>
@@ -489,6 +517,8 @@ Public Class MessageItemsBO
         msg_height
         msg_created
         msg_modified
+        msg_Category
+        msg_IsTranslated
         CUSTOM_FIELD
     End Enum
 
@@ -1093,9 +1123,9 @@ Public Class MessageItemsBO
 
     ''' <summary>
     ''' Builds the shared field tables once per process, before the type is first used. Each table
-    ''' must list the same 17 fields as AllFieldNames, CreateTableSchema and the field enum; a field
-    ''' added in one place only is missing from lookups in the others. Only _FieldEnums holds an
-    ''' 18th entry, CUSTOM_FIELD. The numbers passed to the constructors are initial capacities, not
+    ''' must list the same 19 fields as AllFieldNames, CreateTableSchema and the field enum; a field
+    ''' added in one place only is missing from lookups in the others. Only _FieldEnums holds a
+    ''' 20th entry, CUSTOM_FIELD. The numbers passed to the constructors are initial capacities, not
     ''' counts.
     ''' </summary>
     Shared Sub New()
@@ -1138,6 +1168,8 @@ Public Class MessageItemsBO
         _AllFieldsList.Add("msg_height")
         _AllFieldsList.Add("msg_created")
         _AllFieldsList.Add("msg_modified")
+        _AllFieldsList.Add("msg_Category")
+        _AllFieldsList.Add("msg_IsTranslated")
 
         _FieldDbTypes = New System.Collections.Generic.Dictionary(Of String, System.Data.DbType)(17)
         _FieldDbTypes.Add("msg_pk", Global.System.Data.DbType.Int32)
@@ -1157,6 +1189,8 @@ Public Class MessageItemsBO
         _FieldDbTypes.Add("msg_height", Global.System.Data.DbType.Int32)
         _FieldDbTypes.Add("msg_created", Global.System.Data.DbType.DateTime)
         _FieldDbTypes.Add("msg_modified", Global.System.Data.DbType.DateTime)
+        _FieldDbTypes.Add("msg_Category", Global.System.Data.DbType.String)
+        _FieldDbTypes.Add("msg_IsTranslated", Global.System.Data.DbType.Boolean)
 
         _FieldEnums = New BusinessLayerFieldEnumDictionary(18)
         _FieldEnums.Add("msg_pk", MessageItemsBOFieldNames.msg_pk)
@@ -1176,6 +1210,8 @@ Public Class MessageItemsBO
         _FieldEnums.Add("msg_height", MessageItemsBOFieldNames.msg_height)
         _FieldEnums.Add("msg_created", MessageItemsBOFieldNames.msg_created)
         _FieldEnums.Add("msg_modified", MessageItemsBOFieldNames.msg_modified)
+        _FieldEnums.Add("msg_Category", MessageItemsBOFieldNames.msg_Category)
+        _FieldEnums.Add("msg_IsTranslated", MessageItemsBOFieldNames.msg_IsTranslated)
         _FieldEnums.Add("CUSTOM_FIELD", MessageItemsBOFieldNames.CUSTOM_FIELD)
 
         _FieldLengths = New System.Collections.Generic.Dictionary(Of String, Integer)(17)
@@ -1196,6 +1232,8 @@ Public Class MessageItemsBO
         _FieldLengths.Add("msg_height", 4)
         _FieldLengths.Add("msg_created", 8)
         _FieldLengths.Add("msg_modified", 8)
+        _FieldLengths.Add("msg_Category", 510)
+        _FieldLengths.Add("msg_IsTranslated", 1)
 
         _FieldNativeDbTypes = New System.Collections.Generic.Dictionary(Of String, Integer)(17)
         _FieldNativeDbTypes.Add("msg_pk", 8)
@@ -1215,6 +1253,8 @@ Public Class MessageItemsBO
         _FieldNativeDbTypes.Add("msg_height", 8)
         _FieldNativeDbTypes.Add("msg_created", 4)
         _FieldNativeDbTypes.Add("msg_modified", 4)
+        _FieldNativeDbTypes.Add("msg_Category", 12)
+        _FieldNativeDbTypes.Add("msg_IsTranslated", 2)
 
     End Sub
 
@@ -1339,6 +1379,117 @@ Public Class MessageItemsBO
         ' The temporary table is disposed once its values are copied into the array.
         CPtbl.Dispose()
         Return aCPArray
+    End Function
+
+    ''' <summary>
+    ''' Loads one project's items of one type in one language, whatever their title.
+    ''' </summary>
+    Public Sub FillAll(ByVal MessageProjectPK As Integer, ByVal ItemType As MessageItemType, ByVal LanguageCodePage As Integer)
+        FillAll(MessageProjectPK, ItemType, "", LanguageCodePage)
+    End Sub
+
+    ''' <summary>
+    ''' The result has a single msg_Category column, distinct and sorted, limited to one project and
+    ''' type.
+    ''' </summary>
+    Public Sub FillDistinctCategories(ByVal MessageProjectPK As Integer, ByVal ItemType As MessageItemType)
+        Dim cmd As New SqlCommand("SELECT DISTINCT msg_Category FROM " & TableNameAndSchema & " WHERE msg_prj_pk = @msg_prj_pk AND msg_type = @msg_type ORDER BY msg_Category")
+        cmd.Parameters.Add("@msg_prj_pk", SqlDbType.Int).Value = MessageProjectPK
+        cmd.Parameters.Add("@msg_type", SqlDbType.Int).Value = CInt(ItemType)
+        Me.FillDataTable(cmd)
+    End Sub
+
+    ''' <summary>
+    ''' Loads the project's items in the source language whose key and type have no row in the
+    ''' destination language.
+    ''' </summary>
+    Public Sub FillWithMissingKeys(ByVal MessageProjectPK As Integer, ByVal SourceLanguage As Integer, ByVal DestinationLanguage As Integer)
+        Dim cmd As New SqlCommand("SELECT " & AllFieldNames & " FROM " & TableNameAndSchema & " src WHERE src.msg_prj_pk = @msg_prj_pk AND src.msg_language = @source " & _
+            "AND NOT EXISTS (SELECT 1 FROM " & TableNameAndSchema & " dest WHERE dest.msg_prj_pk = src.msg_prj_pk AND dest.msg_language = @destination " & _
+            "AND dest.msg_key = src.msg_key AND dest.msg_type = src.msg_type) ORDER BY src.msg_key")
+        cmd.Parameters.Add("@msg_prj_pk", SqlDbType.Int).Value = MessageProjectPK
+        cmd.Parameters.Add("@source", SqlDbType.Int).Value = SourceLanguage
+        cmd.Parameters.Add("@destination", SqlDbType.Int).Value = DestinationLanguage
+        Me.FillDataTable(cmd)
+    End Sub
+
+    ''' <summary>
+    ''' Loads the from-language items of a translation project's project whose row with the same
+    ''' key and type in the to-language still holds the same text, so they are not translated yet.
+    ''' </summary>
+    Public Sub FillWithUntranslatedByMatchingSameText(ByVal TranslationProjectPK As Integer)
+        Dim cmd As New SqlCommand("SELECT " & AllFieldNames & " FROM " & TableNameAndSchema & " src JOIN MessageTranslationProjects mtp ON mtp.mtp_pk = @mtp_pk " & _
+            "AND src.msg_prj_pk = mtp.mtp_prj_pk AND src.msg_language = mtp.mtp_fromcodepage " & _
+            "WHERE EXISTS (SELECT 1 FROM " & TableNameAndSchema & " dest WHERE dest.msg_prj_pk = src.msg_prj_pk AND dest.msg_language = mtp.mtp_tocodepage " & _
+            "AND dest.msg_key = src.msg_key AND dest.msg_type = src.msg_type AND dest.msg_text = src.msg_text)")
+        cmd.Parameters.Add("@mtp_pk", SqlDbType.Int).Value = TranslationProjectPK
+        Me.FillDataTable(cmd)
+    End Sub
+
+    ''' <summary>
+    ''' Type, key and title or text of each listed item, by its key: messages show their title,
+    ''' text values their text. An empty list gives an empty dictionary.
+    ''' </summary>
+    Public Function GetAllMessagesAndTitles(ByVal MessagePKs As Integer()) As Dictionary(Of Integer, MessageTitleAndText)
+        Dim result As New Dictionary(Of Integer, MessageTitleAndText)
+        If MessagePKs.Length = 0 Then Return result
+        Dim cmd As New SqlCommand
+        Dim names As New List(Of String)
+        For i As Integer = 0 To MessagePKs.Length - 1
+            names.Add("@pk" & i.ToString)
+            cmd.Parameters.Add("@pk" & i.ToString, SqlDbType.Int).Value = MessagePKs(i)
+        Next
+        cmd.CommandText = "SELECT msg_pk, msg_type, msg_key, msg_title, msg_text FROM " & TableNameAndSchema & " WHERE msg_pk IN (" & String.Join(",", names) & ")"
+        For Each row As DataRow In Me.GetDataTable(cmd).Rows
+            Dim item As New MessageTitleAndText
+            item.ItemType = CType(CInt(row("msg_type")), MessageItemType)
+            item.MessageKey = CStr(row("msg_key"))
+            item.Text = CStr(If(item.ItemType = MessageItemType.Message, row("msg_title"), row("msg_text")))
+            result(CInt(row("msg_pk"))) = item
+        Next
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Deletes, at once, the project's item with this key in this language (the name is spelt as
+    ''' its caller spells it).
+    ''' </summary>
+    Public Sub DeleteByKeyAndLangauge(ByVal MessageProjectPK As Integer, ByVal LanguageCodePage As Integer, ByVal KeyName As String)
+        Dim cmd As New SqlCommand("DELETE FROM " & TableNameAndSchema & " WHERE msg_prj_pk = @msg_prj_pk AND msg_language = @msg_language AND msg_key = @msg_key")
+        cmd.Parameters.Add("@msg_prj_pk", SqlDbType.Int).Value = MessageProjectPK
+        cmd.Parameters.Add("@msg_language", SqlDbType.Int).Value = LanguageCodePage
+        cmd.Parameters.Add("@msg_key", SqlDbType.VarChar).Value = KeyName
+        Me.ExecuteNonQuery(cmd)
+    End Sub
+
+    ''' <summary>
+    ''' Moves one item into another project.
+    ''' </summary>
+    Public Shared Sub MoveItemToProject(ByVal MessagePK As Integer, ByVal MessageProjectPK As Integer)
+        Using items As New MessageItemsBO
+            Dim cmd As New SqlCommand("UPDATE " & items.TableNameAndSchema & " SET msg_prj_pk = @msg_prj_pk WHERE msg_pk = @msg_pk")
+            cmd.Parameters.Add("@msg_prj_pk", SqlDbType.Int).Value = MessageProjectPK
+            cmd.Parameters.Add("@msg_pk", SqlDbType.Int).Value = MessagePK
+            items.ExecuteNonQuery(cmd)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' One row of counts for a project: distinct keys and rows of messages, of text values, and of
+    ''' both together.
+    ''' </summary>
+    Public Shared Function GetItemTotalsByProject(ByVal MessageProjectPK As Integer) As DataTable
+        Using items As New MessageItemsBO
+            Dim cmd As New SqlCommand("SELECT " & _
+                "COUNT(DISTINCT CASE WHEN msg_type = 1 THEN msg_key END) AS UniqueMessageCount, " & _
+                "COALESCE(SUM(CASE WHEN msg_type = 1 THEN 1 ELSE 0 END), 0) AS TotalMessageCount, " & _
+                "COUNT(DISTINCT CASE WHEN msg_type = 2 THEN msg_key END) AS UniqueTextValueCount, " & _
+                "COALESCE(SUM(CASE WHEN msg_type = 2 THEN 1 ELSE 0 END), 0) AS TotalTextValueCount, " & _
+                "COUNT(DISTINCT msg_key) AS UniqueKeyCount, COUNT(*) AS TotalKeyCount " & _
+                "FROM " & items.TableNameAndSchema & " WHERE msg_prj_pk = @msg_prj_pk")
+            cmd.Parameters.Add("@msg_prj_pk", SqlDbType.Int).Value = MessageProjectPK
+            Return items.GetDataTable(cmd)
+        End Using
     End Function
 
 #End Region

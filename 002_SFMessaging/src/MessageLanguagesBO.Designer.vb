@@ -118,7 +118,7 @@ Partial Public Class MessageLanguagesBO
     Protected Overrides ReadOnly Property AllFieldNames() As String
         Get
             'Returns a string of all field names in the table
-            Return "[lng_pk],[lng_prj_pk],[lng_codepage],[lng_isolanguage],[lng_yes],[lng_no],[lng_retry],[lng_cancel],[lng_baselanguage],[lng_created]"
+            Return "[lng_pk],[lng_prj_pk],[lng_codepage],[lng_isolanguage],[lng_yes],[lng_no],[lng_retry],[lng_cancel],[lng_baselanguage],[lng_created],[lng_EventId],[lng_SpellerLanguage]"
         End Get
     End Property
 
@@ -150,7 +150,7 @@ Partial Public Class MessageLanguagesBO
 
     Protected Overrides Function CreateTableSchema() As System.Data.DataColumn()
         'Returns a DataColumn array representing the schema of the table
-        Dim tableSchemaBuilder(9) As System.Data.DataColumn
+        Dim tableSchemaBuilder(11) As System.Data.DataColumn
         tableSchemaBuilder(0) = New System.Data.DataColumn("lng_pk", GetType(Integer))
         tableSchemaBuilder(1) = New System.Data.DataColumn("lng_prj_pk", GetType(Integer))
         tableSchemaBuilder(2) = New System.Data.DataColumn("lng_codepage", GetType(Integer))
@@ -161,6 +161,8 @@ Partial Public Class MessageLanguagesBO
         tableSchemaBuilder(7) = New System.Data.DataColumn("lng_cancel", GetType(String))
         tableSchemaBuilder(8) = New System.Data.DataColumn("lng_baselanguage", GetType(Boolean))
         tableSchemaBuilder(9) = New System.Data.DataColumn("lng_created", GetType(System.DateTime))
+        tableSchemaBuilder(10) = New System.Data.DataColumn("lng_EventId", GetType(Integer))
+        tableSchemaBuilder(11) = New System.Data.DataColumn("lng_SpellerLanguage", GetType(Integer))
 
         Return tableSchemaBuilder
     End Function
@@ -206,7 +208,7 @@ Partial Public Class MessageLanguagesBO
             Return _AllFieldsList
         End Get
     End Property
-    Private Shared _AllFieldsList As New List(Of String)(10) From {"lng_pk", "lng_prj_pk", "lng_codepage", "lng_isolanguage", "lng_yes", "lng_no", "lng_retry", "lng_cancel", "lng_baselanguage", "lng_created"}
+    Private Shared _AllFieldsList As New List(Of String)(12) From {"lng_pk", "lng_prj_pk", "lng_codepage", "lng_isolanguage", "lng_yes", "lng_no", "lng_retry", "lng_cancel", "lng_baselanguage", "lng_created", "lng_EventId", "lng_SpellerLanguage"}
 
     Public Overrides ReadOnly Property FieldDbTypes() As System.Collections.Generic.Dictionary(Of String, DbType)
         Get
@@ -223,7 +225,9 @@ Partial Public Class MessageLanguagesBO
         {"lng_retry", DbType.String}, _
         {"lng_cancel", DbType.String}, _
         {"lng_baselanguage", DbType.Boolean}, _
-        {"lng_created", DbType.DateTime} _
+        {"lng_created", DbType.DateTime}, _
+        {"lng_EventId", DbType.Int32}, _
+        {"lng_SpellerLanguage", DbType.Int32} _
     }
 
     Public Overrides ReadOnly Property FieldEnums() As MicroFour.StrataFrame.Business.BusinessLayerFieldEnumDictionary
@@ -242,6 +246,8 @@ Partial Public Class MessageLanguagesBO
         {"lng_cancel", MessageLanguagesBOFieldNames.lng_cancel}, _
         {"lng_baselanguage", MessageLanguagesBOFieldNames.lng_baselanguage}, _
         {"lng_created", MessageLanguagesBOFieldNames.lng_created}, _
+        {"lng_EventId", MessageLanguagesBOFieldNames.lng_EventId}, _
+        {"lng_SpellerLanguage", MessageLanguagesBOFieldNames.lng_SpellerLanguage}, _
         {"CUSTOM_FIELD", MessageLanguagesBOFieldNames.CUSTOM_FIELD} _
     }
 
@@ -260,7 +266,9 @@ Partial Public Class MessageLanguagesBO
         {"lng_retry", 510}, _
         {"lng_cancel", 510}, _
         {"lng_baselanguage", 1}, _
-        {"lng_created", 8} _
+        {"lng_created", 8}, _
+        {"lng_EventId", 4}, _
+        {"lng_SpellerLanguage", 4} _
     }
 
     Public Overrides ReadOnly Property FieldNativeDbTypes() As System.Collections.Generic.Dictionary(Of String, System.Int32)
@@ -278,7 +286,9 @@ Partial Public Class MessageLanguagesBO
         {"lng_retry", 12}, _
         {"lng_cancel", 12}, _
         {"lng_baselanguage", 2}, _
-        {"lng_created", 4} _
+        {"lng_created", 4}, _
+        {"lng_EventId", 8}, _
+        {"lng_SpellerLanguage", 8} _
     }
 
 #Region " Properties "
@@ -473,6 +483,32 @@ Partial Public Class MessageLanguagesBO
         End Set
     End Property
 
+    <Browsable(False)> _
+    <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    <BusinessFieldDisplayInEditor()> _
+    <Description("Event Id")> _
+    Public Property lng_EventId() As Integer
+        Get
+            Return CType(CurrentRow("lng_EventId"), Integer)
+        End Get
+        Set(ByVal Value As Integer)
+            CurrentRow("lng_EventId") = Value
+        End Set
+    End Property
+
+    <Browsable(False)> _
+    <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+    <BusinessFieldDisplayInEditor()> _
+    <Description("Spell Checking Language")> _
+    Public Property lng_SpellerLanguage() As SpellerLanguages
+        Get
+            Return CType(CurrentRow("lng_SpellerLanguage"), SpellerLanguages)
+        End Get
+        Set(ByVal Value As SpellerLanguages)
+            CurrentRow("lng_SpellerLanguage") = CInt(Value)
+        End Set
+    End Property
+
 
 #End Region  'Properties
 
@@ -489,6 +525,8 @@ Partial Public Class MessageLanguagesBO
         lng_cancel
         lng_baselanguage
         lng_created
+        lng_EventId
+        lng_SpellerLanguage
         CUSTOM_FIELD
     End Enum
 

@@ -591,4 +591,14 @@ Public Class MessageTranslationItemsBO
 	End Sub
 
 
+	''' <summary>
+	''' True when the message item is already in a translation project other than this one.
+	''' </summary>
+	Public Function IsInExistingProject(ByVal MessagePK As Integer, ByVal TranslationProjectPK As Integer) As Boolean
+		Dim cmd As New System.Data.SqlClient.SqlCommand("SELECT COUNT(*) FROM " & TableNameAndSchema & " WHERE mti_msg_pk = @mti_msg_pk AND mti_mtp_pk <> @mti_mtp_pk")
+		cmd.Parameters.Add("@mti_msg_pk", SqlDbType.Int).Value = MessagePK
+		cmd.Parameters.Add("@mti_mtp_pk", SqlDbType.Int).Value = TranslationProjectPK
+		Return CInt(ExecuteScalar(cmd)) > 0
+	End Function
+
 End Class

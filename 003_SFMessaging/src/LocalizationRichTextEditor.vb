@@ -10,7 +10,7 @@ Imports MicroFour.StrataFrame.Business
 ''' Spell-checking rich text box bound to StrataFrame business objects. Bold, italic and underline
 ''' shortcuts are routed to an assigned formatting tool strip.
 ''' </summary>
-<ToolboxBitmap(GetType(RichTextBox))> _
+<ToolboxBitmap(GetType(System.Windows.Forms.RichTextBox))> _
 Public Class LocalizationRichTextEditor
     Inherits Keyoti.RapidSpell.AYTRichTextBox
     Implements IBusinessBindable, INotifyPropertyChanged, IInitializeBusinessObject, IRichTextFormatting

@@ -1,3 +1,4 @@
+Imports System
 Imports MicroFour.StrataFrame.Messaging
 Imports MicroFour.StrataFrame.UI.Windows.Forms
 Imports MicroFour.StrataFrame.UI

@@ -1,3 +1,4 @@
+Imports System
 Imports MicroFour.StrataFrame.Business
 Imports MicroFour.StrataFrame.UI
 

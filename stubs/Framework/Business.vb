@@ -4,6 +4,7 @@
 Imports System.ComponentModel
 Imports System.Data.Common
 Imports MicroFour.StrataFrame.Data
+Imports MicroFour.StrataFrame.UI.Windows.Forms
 
 Namespace MicroFour.StrataFrame.Business
 
@@ -116,21 +117,46 @@ Namespace MicroFour.StrataFrame.Business
     Public MustInherit Class BusinessLayerBase
         Inherits Component
 
-        Private ReadOnly _BoundControls As New List(Of Object)
+        Private ReadOnly _BoundControls As New List(Of IBusinessBindable)
+        Private ReadOnly _Unhook As New Dictionary(Of IBusinessBindable, Action)
 
-        Public Sub AddToListOfBoundControls(ByVal control As Object)
-            If Not _BoundControls.Contains(control) Then _BoundControls.Add(control)
+        ''' <summary>
+        ''' A control bound to this object: it shows the current row's field, and its changes (the
+        ''' BindingProperty's Changed event, or PropertyChanged) are written into the row.
+        ''' </summary>
+        Public Sub AddToListOfBoundControls(ByVal control As IBusinessBindable)
+            If _BoundControls.Contains(control) Then Return
+            _BoundControls.Add(control)
+            Dim notify = TryCast(control, INotifyPropertyChanged)
+            If notify IsNot Nothing Then
+                Dim handler As PropertyChangedEventHandler = Sub(sender, e)
+                                                                 If e.PropertyName = control.BindingProperty Then OnBoundControlChanged(control, e)
+                                                             End Sub
+                AddHandler notify.PropertyChanged, handler
+                _Unhook(control) = Sub() RemoveHandler notify.PropertyChanged, handler
+            Else
+                Dim changed = If(control.GetType().GetEvent(control.BindingProperty & "Changed"), control.GetType().GetEvent("TextChanged"))
+                Dim handler As New EventHandler(AddressOf OnBoundControlChanged)
+                changed.AddEventHandler(control, handler)
+                _Unhook(control) = Sub() changed.RemoveEventHandler(control, handler)
+            End If
+            OnBoundControlAdded(control)
         End Sub
 
-        Public Sub RemoveFromListOfBoundControls(ByVal control As Object)
-            _BoundControls.Remove(control)
+        Public Sub RemoveFromListOfBoundControls(ByVal control As IBusinessBindable)
+            If Not _BoundControls.Remove(control) Then Return
+            _Unhook(control)()
+            _Unhook.Remove(control)
         End Sub
 
-        Protected ReadOnly Property BoundControls As List(Of Object)
+        Protected ReadOnly Property BoundControls As List(Of IBusinessBindable)
             Get
                 Return _BoundControls
             End Get
         End Property
+
+        Protected MustOverride Sub OnBoundControlAdded(ByVal control As IBusinessBindable)
+        Protected MustOverride Sub OnBoundControlChanged(ByVal sender As Object, ByVal e As EventArgs)
 
     End Class
 
@@ -168,6 +194,45 @@ Namespace MicroFour.StrataFrame.Business
         Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
             MyBase.New()
         End Sub
+
+#Region " Bound controls "
+
+        Private _Pushing As Boolean
+
+        Protected Overrides Sub OnBoundControlAdded(ByVal control As IBusinessBindable)
+            PushToControl(control)
+        End Sub
+
+        Protected Overrides Sub OnBoundControlChanged(ByVal sender As Object, ByVal e As EventArgs)
+            If _Pushing Then Return
+            _Pushing = True
+            Try
+                BindingEngine.Pull(CType(sender, IBusinessBindable), CurrentRow)
+            Finally
+                _Pushing = False
+            End Try
+        End Sub
+
+        Private Sub PushToControl(ByVal control As IBusinessBindable)
+            Dim wasPushing = _Pushing
+            _Pushing = True
+            Try
+                BindingEngine.Push(control, CurrentRow)
+                If ManageUIReadOnlyState AndAlso Not control.IgnoreManageUIReadOnlyState Then control.BindingEditable = EditingState <> BusinessEditingState.Idle AndAlso CurrentRow IsNot Nothing
+            Finally
+                _Pushing = wasPushing
+            End Try
+        End Sub
+
+        ''' <summary>Shows the current row in every bound control.</summary>
+        Public Sub RefreshBoundControls()
+            If _Pushing Then Return
+            For Each control In BoundControls.ToList()
+                PushToControl(control)
+            Next
+        End Sub
+
+#End Region
 
 #Region " Description of the table "
 
@@ -262,7 +327,7 @@ Namespace MicroFour.StrataFrame.Business
 
         Public Property ParentContainer As System.Windows.Forms.ContainerControl
         Public Property SynchronizingObject As ISynchronizeInvoke
-        Public Property ManageUIReadOnlyState As Boolean
+        Public Property ManageUIReadOnlyState As Boolean = True
         Public Property UpdateConcurrencyType As ConcurrencyTypeOptions
 
         ''' <summary>New rows take their foreign key from this object's current row.</summary>
@@ -301,17 +366,26 @@ Namespace MicroFour.StrataFrame.Business
             If _Table IsNot Nothing Then
                 RemoveHandler _Table.RowChanged, AddressOf OnTableChanged
                 RemoveHandler _Table.RowDeleted, AddressOf OnTableChanged
+                RemoveHandler _Table.ColumnChanged, AddressOf OnColumnChanged
             End If
             _Table = table
             If String.IsNullOrEmpty(_Table.TableName) Then _Table.TableName = TableName
             AddHandler _Table.RowChanged, AddressOf OnTableChanged
             AddHandler _Table.RowDeleted, AddressOf OnTableChanged
+            AddHandler _Table.ColumnChanged, AddressOf OnColumnChanged
+            _Row = Nothing
             MoveTo(0)
+            RefreshBoundControls()
             CheckDirtyChanged()
         End Sub
 
         Private Sub OnTableChanged(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
             CheckDirtyChanged()
+            If e.Row Is _Row Then RefreshBoundControls()
+        End Sub
+
+        Private Sub OnColumnChanged(ByVal sender As Object, ByVal e As DataColumnChangeEventArgs)
+            If e.Row Is _Row Then RefreshBoundControls()
         End Sub
 
         Private Sub CheckDirtyChanged()
@@ -360,7 +434,17 @@ Namespace MicroFour.StrataFrame.Business
             End Get
         End Property
 
+        Private _EditingState As BusinessEditingState
+
         Public Property EditingState As BusinessEditingState
+            Get
+                Return _EditingState
+            End Get
+            Set(ByVal value As BusinessEditingState)
+                _EditingState = value
+                RefreshBoundControls()
+            End Set
+        End Property
 
         Public ReadOnly Property BrokenRules As BrokenRulesCollection
             Get
@@ -417,6 +501,7 @@ Namespace MicroFour.StrataFrame.Business
                 Return False
             End If
             RaiseEvent Navigated(New NavigatedEventArgs())
+            RefreshBoundControls()
             Return True
         End Function
 
@@ -425,6 +510,7 @@ Namespace MicroFour.StrataFrame.Business
             _Index = -1
             Dim found = CurrentRowIndex >= 0
             RaiseEvent Navigated(New NavigatedEventArgs())
+            RefreshBoundControls()
             Return found
         End Function
 
@@ -544,8 +630,18 @@ Namespace MicroFour.StrataFrame.Business
         End Function
 
         Public Sub FillByParentPrimaryKey(ByVal parentPrimaryKey As Object)
-            Dim relation = CType(ParentRelationship, BusinessParentRelationship)
-            FillDataTable(KeyCommand("SELECT " & AllFieldNames & " FROM " & TableNameAndSchema, relation.ForeignKeyField, New Object() {parentPrimaryKey}))
+            FillWhere(CType(ParentRelationship, BusinessParentRelationship).ForeignKeyField(0), parentPrimaryKey)
+        End Sub
+
+        Friend Sub FillWhere(ByVal field As String, ByVal value As Object)
+            FillDataTable(KeyCommand("SELECT " & AllFieldNames & " FROM " & TableNameAndSchema, {field}, {value}))
+        End Sub
+
+        ''' <summary>The records whose field is among the link table's linkField values for one key.</summary>
+        Friend Sub FillWhereIn(ByVal field As String, ByVal link As BusinessLayer, ByVal linkField As String, ByVal linkKeyField As String, ByVal value As Object)
+            Dim cmd = KeyCommand("SELECT [" & linkField & "] FROM " & link.TableNameAndSchema, {linkKeyField}, {value})
+            cmd.CommandText = "SELECT " & AllFieldNames & " FROM " & TableNameAndSchema & " WHERE [" & field & "] IN (" & cmd.CommandText & ")"
+            FillDataTable(cmd)
         End Sub
 
         Public Function DeleteByPrimaryKey(ByVal primaryKey As Object) As Integer

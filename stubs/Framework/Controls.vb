@@ -177,20 +177,5 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
     End Class
 
-    Public Class ListView
-        Inherits System.Windows.Forms.ListView
-        Public Property ParentContainer As System.Windows.Forms.ContainerControl
-    End Class
-
-    Public Class ComboBox
-        Inherits System.Windows.Forms.ComboBox
-        Public Property ParentContainer As System.Windows.Forms.ContainerControl
-        Public Property BusinessObjectEvaluated As Boolean
-    End Class
-
-    ''' <summary>The base form of every window.</summary>
-    Public Class StandardForm
-        Inherits System.Windows.Forms.Form
-    End Class
 
 End Namespace

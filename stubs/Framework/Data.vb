@@ -119,7 +119,7 @@ Namespace MicroFour.StrataFrame.Data
     ''' The program's data sources: each key a business object names ("StrataFrame") maps to a
     ''' connection string, kept in the program's config file under the same name.
     ''' </summary>
-    Public NotInheritable Class ConnectionManager
+    Partial Public NotInheritable Class ConnectionManager
 
         Private Sub New()
         End Sub
