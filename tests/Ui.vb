@@ -21,7 +21,7 @@ Public Module Ui
         thread.SetApartmentState(ApartmentState.STA)
         thread.Start()
         thread.Join()
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
     ''' <summary>Lets the window work until the condition holds; fails after the timeout.</summary>
@@ -44,9 +44,18 @@ Public Module Ui
 
     ''' <summary>When a window with this caption opens (a modal one too), hands it to the action once.</summary>
     Public Sub WhenWindowOpens(ByVal caption As String, ByVal action As Action(Of Form))
+        WhenWindowOpens(Function(f) f.Text = caption, action)
+    End Sub
+
+    ''' <summary>When a window of this type opens (a modal one too), hands it to the action once.</summary>
+    Public Sub WhenOpens(Of T As Form)(ByVal action As Action(Of T))
+        WhenWindowOpens(Function(f) TypeOf f Is T, Sub(f) action(CType(f, T)))
+    End Sub
+
+    Public Sub WhenWindowOpens(ByVal match As Func(Of Form, Boolean), ByVal action As Action(Of Form))
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = caption AndAlso f.Visible)
+                                   Dim form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso match(f))
                                    If form Is Nothing Then Return
                                    timer.Stop()
                                    action(form)

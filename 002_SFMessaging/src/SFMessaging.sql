@@ -78,3 +78,6 @@ DELIMITER ;
 
 INSERT INTO MessageProjects (prj_title, prj_type, prj_outputpath, prj_includecommon, prj_created)
 VALUES ('Common Message Repository', 1, '', FALSE, NOW());
+
+INSERT INTO MessageLanguages (lng_prj_pk, lng_codepage, lng_isolanguage, lng_yes, lng_no, lng_retry, lng_cancel, lng_baselanguage, lng_created)
+SELECT prj_pk, 1033, 'eng', 'Yes', 'No', 'Retry', 'Cancel', TRUE, NOW() FROM MessageProjects WHERE prj_type = 1;

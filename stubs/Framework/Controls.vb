@@ -106,17 +106,61 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     End Class
 
     Public Class DetailWindowItem
+        Private _Value As String = ""
+        Private _ValueBold As Boolean
+        Private _ValueColor As Color = SystemColors.WindowText
+
+        ''' <summary>The window that shows the item; it repaints when a value changes.</summary>
+        Friend Property Owner As ThemedDetailWindow
+
         Public Property Name As String = ""
         Public Property Description As String = ""
-        Public Property Value As String = ""
-        Public Property ValueBold As Boolean
-        Public Property ValueColor As Color = SystemColors.WindowText
         Public Property DescriptionShadow As Boolean
         Public Property ValueTextAlignment As System.Windows.Forms.HorizontalAlignment = System.Windows.Forms.HorizontalAlignment.Left
+
+        Public Property Value As String
+            Get
+                Return _Value
+            End Get
+            Set(ByVal value As String)
+                _Value = value
+                Changed()
+            End Set
+        End Property
+
+        Public Property ValueBold As Boolean
+            Get
+                Return _ValueBold
+            End Get
+            Set(ByVal value As Boolean)
+                _ValueBold = value
+                Changed()
+            End Set
+        End Property
+
+        Public Property ValueColor As Color
+            Get
+                Return _ValueColor
+            End Get
+            Set(ByVal value As Color)
+                _ValueColor = value
+                Changed()
+            End Set
+        End Property
+
+        Private Sub Changed()
+            If Owner IsNot Nothing Then Owner.ItemChanged()
+        End Sub
     End Class
 
     Public Class DetailWindowItemCollection
         Inherits System.Collections.ObjectModel.Collection(Of DetailWindowItem)
+
+        Private ReadOnly _Owner As ThemedDetailWindow
+
+        Public Sub New(ByVal owner As ThemedDetailWindow)
+            _Owner = owner
+        End Sub
 
         Default Public Overloads ReadOnly Property Item(ByVal name As String) As DetailWindowItem
             Get
@@ -129,6 +173,12 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
                 Add(i)
             Next
         End Sub
+
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As DetailWindowItem)
+            item.Owner = _Owner
+            MyBase.InsertItem(index, item)
+            _Owner.ItemChanged()
+        End Sub
     End Class
 
     ''' <summary>Rows of "description: value", each value in its own colour and weight.</summary>
@@ -140,9 +190,14 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Public Sub New()
             SetStyle(System.Windows.Forms.ControlStyles.AllPaintingInWmPaint Or System.Windows.Forms.ControlStyles.OptimizedDoubleBuffer Or System.Windows.Forms.ControlStyles.ResizeRedraw Or System.Windows.Forms.ControlStyles.UserPaint, True)
             BackColor = Color.White
+            Items = New DetailWindowItemCollection(Me)
         End Sub
 
-        Public ReadOnly Property Items As New DetailWindowItemCollection
+        Friend Sub ItemChanged()
+            If _Updating = 0 Then Invalidate()
+        End Sub
+
+        Public ReadOnly Property Items As DetailWindowItemCollection
         Public Property RowHeight As Integer = 18
         Public Property UseAlternateThemeColors As Boolean
         Public Property ParentContainer As System.Windows.Forms.ContainerControl

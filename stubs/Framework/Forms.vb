@@ -174,6 +174,16 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             Return If(writable, hive.CreateSubKey(path), hive.OpenSubKey(path))
         End Function
 
+        ''' <summary>
+        ''' A form that is given an MdiClient becomes the MDI parent through it, as under the .NET
+        ''' Framework; Mono keeps its own client in the field mdi_container.
+        ''' </summary>
+        Protected Overrides Sub OnControlAdded(ByVal e As System.Windows.Forms.ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            Dim client = GetType(System.Windows.Forms.Form).GetField("mdi_container", BindingFlags.Instance Or BindingFlags.NonPublic)
+            If TypeOf e.Control Is System.Windows.Forms.MdiClient AndAlso client IsNot Nothing AndAlso client.GetValue(Me) Is Nothing Then client.SetValue(Me, e.Control)
+        End Sub
+
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             Using key = OpenRegistryKey(False)
                 Dim state = If(key Is Nothing, Nothing, TryCast(key.GetValue("SF_FormState"), String))
