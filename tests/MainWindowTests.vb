@@ -52,4 +52,173 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    Private Shared Function ProjectTitle(ByVal projectPk As Integer) As String
+        Using project As New MessageProjectsBO
+            project.FillByPrimaryKey(projectPk)
+            Return If(project.Count = 0, Nothing, project.prj_title)
+        End Using
+    End Function
+
+    Private Shared Function ItemOf(ByVal list As ListView, ByVal projectPk As Integer) As ListViewItem
+        Return list.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(i) CInt(i.Tag) = projectPk)
+    End Function
+
+    <Fact>
+    Public Sub OpenProjectListsSortsEditsDeletesAndOpensProjects()
+        Dim kept = NewProject(False, 1033)
+        Dim doomed = NewProject(False, 1033)
+        Dim renamed = UniqueName("Renamed")
+        OnUiThread(Sub()
+                       Dim main = OpenMain()
+                       WhenOpens(Of ProjectOpenDialog)(Sub(dialog)
+                                                           Dim list = Find(Of ListView)(dialog, "lstProjects")
+                                                           Assert.Equal("server_message.png", ItemOf(list, CommonRepository()).ImageKey)
+                                                           Assert.Equal("message.png", ItemOf(list, kept).ImageKey)
+                                                           Dim titles = list.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToList()
+                                                           Assert.Equal(titles.OrderBy(Function(t) t, StringComparer.CurrentCultureIgnoreCase).ToList(), titles)
+                                                           ItemOf(list, doomed).Selected = True
+                                                           Click(dialog, "Delete")
+                                                           Assert.Null(ItemOf(list, doomed))
+                                                           ItemOf(list, kept).Selected = True
+                                                           WhenOpens(Of ProjectNewDialog)(Sub(editDialog)
+                                                                                              Find(Of Textbox)(editDialog, "txtName").Text = renamed
+                                                                                              Click(editDialog, "Save")
+                                                                                          End Sub)
+                                                           Click(dialog, "Edit...")
+                                                           ItemOf(list, kept).Selected = True
+                                                           Assert.Equal(renamed, ItemOf(list, kept).SubItems(1).Text)
+                                                           Click(dialog, "Open")
+                                                       End Sub)
+                       ClickLink(main, "tlmActions", "OpenProject")
+                       Assert.Equal(kept, main.MdiChildren.OfType(Of MessageEditor)().Single().ProjectPk)
+                   End Sub)
+        Assert.Null(ProjectTitle(doomed))
+        Assert.Equal(renamed, ProjectTitle(kept))
+    End Sub
+
+    <Fact>
+    Public Sub LanguagesAreAddedEditedAndRemovedAndADuplicateCodePageIsRefused()
+        Dim projectPk = NewProject(False, 1033, 1036)
+        Dim shown As New List(Of String)
+        OnUiThread(Sub()
+                       Dim dialog As New ProjectNewDialog(False, projectPk)
+                       dialog.Show()
+                       Dim settings = Find(Of ProjectSettingsControl)(dialog, "ProjectSettingsControl1")
+                       Dim list = Find(Of ListView)(settings, "lstLanguages")
+                       Dim tools = Find(Of ThemedToolStrip)(settings, "ThemedToolStrip1")
+                       WaitUntil(Function() list.Items.Count = 2)
+                       WhenOpens(Of ProjectLanguageDialog)(Sub(child)
+                                                               Find(Of ComboBox)(child, "cboLanguage").SelectedValue = 1033
+                                                               Click(child, "OK")
+                                                               shown.Add(If(child.Visible AndAlso InfoBoxShown("Broken Rules"), "refused", "accepted"))
+                                                               Find(Of ComboBox)(child, "cboLanguage").SelectedValue = 1031
+                                                               Find(Of Textbox)(child, "Textbox1").Text = "Ja"
+                                                               Find(Of Textbox)(child, "Textbox5").Text = "42"
+                                                               Find(Of ComboBox)(child, "cboSpellCheck").SelectedValue = CInt(SpellerLanguages.Rapidspell)
+                                                               Click(child, "OK")
+                                                           End Sub)
+                       tools.Items("cmdAdd").PerformClick()
+                       Assert.Equal(3, list.Items.Count)
+                       list.Items.Cast(Of ListViewItem)().First(Function(i) i.ImageKey = "1036D").Selected = True
+                       WhenOpens(Of ProjectLanguageDialog)(Sub(child)
+                                                               Find(Of Textbox)(child, "Textbox2").Text = "Non"
+                                                               Click(child, "OK")
+                                                           End Sub)
+                       tools.Items("cmdEdit").PerformClick()
+                       WhenOpens(Of ProjectLanguageDialog)(Sub(child) Click(child, "Cancel"))
+                       tools.Items("cmdAdd").PerformClick()
+                       Assert.Equal(3, list.Items.Count)
+                       list.Items.Cast(Of ListViewItem)().First(Function(i) i.ImageKey = "1033D").Selected = True
+                       tools.Items("cmdRemove").PerformClick()
+                       Assert.Equal(2, list.Items.Count)
+                       Click(dialog, "Save")
+                   End Sub)
+        Assert.Equal({"refused"}, shown)
+        Using languages As New MessageLanguagesBO
+            languages.FillByParentPrimaryKey(projectPk)
+            Dim rows = languages.CurrentDataTable.Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("lng_codepage")))
+            Assert.Equal({1031, 1036}, rows.Keys.OrderBy(Function(k) k).ToArray())
+            Assert.Equal("Ja", rows(1031)("lng_yes"))
+            Assert.Equal(42, rows(1031)("lng_EventId"))
+            Assert.Equal(CInt(SpellerLanguages.Rapidspell), rows(1031)("lng_SpellerLanguage"))
+            Assert.Equal("Non", rows(1036)("lng_no"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RepositoryAndOpenWindowsSwitchEditorsAndClosingRemovesTheLink()
+        Dim projectPk = NewProject(False, 1033)
+        OnUiThread(Sub()
+                       Dim main = OpenMain()
+                       ClickLink(main, "tlmActions", "Repository")
+                       Dim repository = main.MdiChildren.OfType(Of MessageEditor)().Single()
+                       Assert.Equal(CommonRepository(), repository.ProjectPk)
+                       Dim links = Find(Of ThemedLinkMenu)(main, "tlmOpenProfiles")
+                       Assert.Empty(links.ItemCollection)
+                       WhenOpens(Of ProjectOpenDialog)(Sub(dialog)
+                                                           ItemOf(Find(Of ListView)(dialog, "lstProjects"), projectPk).Selected = True
+                                                           Click(dialog, "Open")
+                                                       End Sub)
+                       ClickLink(main, "tlmActions", "OpenProject")
+                       Dim editor = main.MdiChildren.OfType(Of MessageEditor)().Single(Function(f) f.ProjectPk = projectPk)
+                       repository.Activate()
+                       ClickLink(main, "tlmOpenProfiles", projectPk.ToString())
+                       Assert.Same(editor, main.ActiveMdiChild)
+                       Assert.Equal(2, main.MdiChildren.Length)
+                       editor.Close()
+                       Assert.Empty(links.ItemCollection)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheVersionAndCopyright()
+        OnUiThread(Sub()
+                       Dim main = OpenMain()
+                       main.mi_Setup_About.PerformClick()
+                       Dim about = main.MdiChildren.OfType(Of AboutMessaging)().Single()
+                       Assert.Contains(GetType(MessageMain).Assembly.GetName().Version.ToString(), Descendants(about).Select(Function(c) c.Text))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StartShowsTheMainWindow()
+        Dim exe = New Uri(GetType(MessageMain).Assembly.CodeBase).LocalPath
+        Using program = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
+            Try
+                Dim search = Process.Start(New ProcessStartInfo("xdotool", "search --sync --onlyvisible --name ""Messaging Editor""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Assert.True(search.WaitForExit(30000))
+                Assert.NotEmpty(search.StandardOutput.ReadToEnd().Trim())
+                Assert.False(program.HasExited)
+            Finally
+                program.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseConnectionChangeClosesTheEditorsAndUsesTheNewConnection()
+        Dim configFile = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        Dim original = File.ReadAllText(configFile)
+        Try
+            OnUiThread(Sub()
+                           GetType(AppMain).GetMethod("SetDataSources", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
+                           Dim main = OpenMain()
+                           ClickLink(main, "tlmActions", "Repository")
+                           Dim changed = ""
+                           WhenWindowOpens(Function(f) f.Text = "StrataFrame Data Store", Sub(dialog)
+                                                                                                Dim box = Descendants(dialog).OfType(Of TextBox)().Single()
+                                                                                                changed = box.Text & ";Connection Timeout=21"
+                                                                                                box.Text = changed
+                                                                                                Click(dialog, "OK")
+                                                                                            End Sub)
+                           main.mi_Setup_DatabaseConnection.PerformClick()
+                           Assert.Empty(main.MdiChildren)
+                           Assert.Equal(changed, MicroFour.StrataFrame.Data.DataLayer.GetConnectionString("StrataFrame"))
+                           Assert.Contains("Connection Timeout=21", File.ReadAllText(configFile))
+                       End Sub)
+        Finally
+            File.WriteAllText(configFile, original)
+        End Try
+    End Sub
+
 End Class

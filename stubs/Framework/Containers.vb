@@ -106,7 +106,8 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             For Each record As BusinessLayer In bo.GetEnumerable()
                 Dim e As New RowPopulatingEventArgs With {.BusinessObject = record}
                 For Each column In settings.FormatColumns
-                    e.Values.Add(New RowPopulatingValue With {.DisplayValue = If(column.PopulationType = ListViewColumnPopulationType.FormattedString, settings.FormatRow(column.FormatString, record.CurrentRow), column.FormatString)})
+                    Dim byEvent = column.PopulationType = ListViewColumnPopulationType.PopulatedThroughEvent OrElse column.PopulationType = ListViewColumnPopulationType.ColumnEvaluatedEvent OrElse column.PopulationType = ListViewColumnPopulationType.Event
+                    e.Values.Add(New RowPopulatingValue With {.DisplayValue = If(byEvent OrElse column.FormatString.Length = 0, column.FormatString, settings.FormatRow(column.FormatString, record.CurrentRow))})
                 Next
                 RaiseEvent RowPopulating(e)
                 Dim item As New System.Windows.Forms.ListViewItem(If(e.Values.Count > 0, e.Values(0).DisplayValue, ""))

@@ -222,24 +222,28 @@ Namespace MicroFour.StrataFrame.Data
     Partial Public NotInheritable Class ConnectionManager
 
         Private Shared ReadOnly _Required As New List(Of String)
+        Private Shared ReadOnly _Connections As New Dictionary(Of String, String)
 
         ''' <summary>A data source the program needs, by the key its business objects name.</summary>
         Public Shared Sub AddRequiredDataSourceItem(ByVal key As String, ByVal title As String, ByVal type As DataSourceTypeOptions, ByVal dataSourceKey As String, ByVal description As String)
             If Not _Required.Contains(dataSourceKey) Then _Required.Add(dataSourceKey)
         End Sub
 
-        ''' <summary>Sets each required data source to its connection string from the program's config.</summary>
+        ''' <summary>Sets each required data source to its connection string (from the program's config, or as last changed).</summary>
         Public Shared Sub SetConnections()
-            System.Configuration.ConfigurationManager.RefreshSection("connectionStrings")
             For Each key In _Required
-                Dim setting = System.Configuration.ConfigurationManager.ConnectionStrings(key)
-                If setting IsNot Nothing Then DataLayer.DataSources(key) = setting.ConnectionString
+                If Not _Connections.ContainsKey(key) Then
+                    Dim setting = System.Configuration.ConfigurationManager.ConnectionStrings(key)
+                    If setting Is Nothing Then Continue For
+                    _Connections(key) = setting.ConnectionString
+                End If
+                DataLayer.DataSources(key) = _Connections(key)
             Next
         End Sub
 
         ''' <summary>Shows the connection string of each data source to change; True when the user saved a change.</summary>
         Public Shared Function ShowAvailableConnectionStrings() As Boolean
-            Dim config = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None)
+            Dim config = System.Configuration.ConfigurationManager.OpenMappedExeConfiguration(New System.Configuration.ExeConfigurationFileMap With {.ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}, System.Configuration.ConfigurationUserLevel.None)
             Using dialog As New System.Windows.Forms.Form With {.Text = If(ApplicationDefaultTitle.Length > 0, ApplicationDefaultTitle, "Connections"), .FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog, .StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen, .ClientSize = New Size(560, 50 + 50 * _Required.Count), .MinimizeBox = False, .MaximizeBox = False}
                 Dim boxes As New Dictionary(Of String, System.Windows.Forms.TextBox)
                 For i = 0 To _Required.Count - 1
@@ -254,6 +258,7 @@ Namespace MicroFour.StrataFrame.Data
                 dialog.CancelButton = cancel
                 If dialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return False
                 For Each pair In boxes
+                    _Connections(pair.Key) = pair.Value.Text
                     Dim setting = config.ConnectionStrings.ConnectionStrings(pair.Key)
                     If setting Is Nothing Then
                         config.ConnectionStrings.ConnectionStrings.Add(New System.Configuration.ConnectionStringSettings(pair.Key, pair.Value.Text))
