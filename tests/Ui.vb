@@ -4,23 +4,40 @@ Imports System.Windows.Forms
 ''' <summary>Runs window tests on a thread of their own and waits on the window the way a user would.</summary>
 Public Module Ui
 
-    ''' <summary>Runs the body on a new STA thread (the thread of its windows) and rethrows its failure.</summary>
-    Public Sub OnUiThread(ByVal body As Action)
-        Dim failure As Exception = Nothing
+    Private ReadOnly Work As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly Worker As Thread = StartWorker()
+
+    ''' <summary>One STA thread holds every window of the tests, as one program's windows share its thread.</summary>
+    Private Function StartWorker() As Thread
         Dim thread As New Thread(Sub()
-                                     Try
-                                         body()
-                                     Catch ex As Exception
-                                         failure = ex
-                                     Finally
-                                         For Each form In Application.OpenForms.Cast(Of Form)().ToList()
-                                             form.Dispose()
-                                         Next
-                                     End Try
-                                 End Sub)
+                                     For Each job In Work.GetConsumingEnumerable()
+                                         job()
+                                     Next
+                                 End Sub) With {.IsBackground = True}
         thread.SetApartmentState(ApartmentState.STA)
         thread.Start()
-        thread.Join()
+        Return thread
+    End Function
+
+    ''' <summary>Runs the body on the window thread, closes the windows it left open, and rethrows its failure.</summary>
+    Public Sub OnUiThread(ByVal body As Action)
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim()
+            Work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             For Each form In Application.OpenForms.Cast(Of Form)().ToList()
+                                 form.Dispose()
+                             Next
+                             Application.DoEvents()
+                             done.Set()
+                         End Try
+                     End Sub)
+            done.Wait()
+        End Using
         If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 

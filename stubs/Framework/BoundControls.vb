@@ -421,6 +421,19 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             If PopulateOnFormLoad = PopulateOnLoadOptions.FormLoad AndAlso Not DesignMode Then Requery()
         End Sub
 
+        ''' <summary>A new list selects its first item by itself; the bound field keeps its value and is shown again.</summary>
+        Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+            Dim wasPopulating = Populating
+            Populating = True
+            Try
+                MyBase.OnDataSourceChanged(e)
+            Finally
+                Populating = wasPopulating
+            End Try
+            Dim bo = TryCast(BusinessObject, BusinessLayer)
+            If bo IsNot Nothing AndAlso Not Populating Then bo.RefreshBoundControls()
+        End Sub
+
         ''' <summary>Fills the list as PopulationType says; a combo with nothing to fill from is left as it is.</summary>
         Public Sub Requery()
             Dim table As New DataTable("List")
@@ -436,14 +449,14 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
                 Case Else
                     Dim settings = PopulationDataSourceSettings
                     If settings Is Nothing OrElse String.IsNullOrEmpty(settings.MethodToExecute) Then Return
-                    Dim bo = settings.Execute(Sub(e) RaiseEvent ListPopulating(e))
-                    Dim source = bo.CurrentDataTable
+                    Dim filled = settings.Execute(Sub(e) RaiseEvent ListPopulating(e))
+                    Dim source = filled.CurrentDataTable
                     table.Columns.Add("Value", If(source.Columns.Contains(settings.ValueMember), source.Columns(settings.ValueMember).DataType, GetType(Object)))
                     If TopMostItem.TopMostDescription.Length > 0 Then table.Rows.Add(TopMostItem.TopMostDescription, Convert.ChangeType(TopMostItem.TopMostValue, table.Columns("Value").DataType))
                     For Each rowView As DataRowView In source.DefaultView
                         table.Rows.Add(settings.FormatRow(settings.FormatString, rowView.Row), If(source.Columns.Contains(settings.ValueMember), rowView.Row(settings.ValueMember), DBNull.Value))
                     Next
-                    bo.Dispose()
+                    filled.Dispose()
             End Select
             Populating = True
             Try
@@ -453,8 +466,8 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             Finally
                 Populating = False
             End Try
-            Dim bo2 = TryCast(BusinessObject, BusinessLayer)
-            If bo2 IsNot Nothing Then bo2.RefreshBoundControls()
+            Dim bo = TryCast(BusinessObject, BusinessLayer)
+            If bo IsNot Nothing Then bo.RefreshBoundControls()
         End Sub
 
         Public Property BindingField As String Implements IBusinessBindable.BindingField
