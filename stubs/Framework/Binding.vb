@@ -69,7 +69,11 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
                 Dim number = CType(control, System.Windows.Forms.NumericUpDown)
                 shown = Math.Min(Math.Max(CDec(shown), number.Minimum), number.Maximum)
             End If
-            If Not Object.Equals(target.GetValue(control, Nothing), shown) Then target.SetValue(control, shown, Nothing)
+            If shown Is Nothing AndAlso TypeOf control Is System.Windows.Forms.ListControl Then
+                CType(control, System.Windows.Forms.ListControl).SelectedIndex = -1
+            ElseIf Not Object.Equals(target.GetValue(control, Nothing), shown) Then
+                target.SetValue(control, shown, Nothing)
+            End If
         End Sub
 
         ''' <summary>Writes the control's value into the row when it differs; True when the row changed.</summary>

@@ -117,10 +117,12 @@ Namespace MicroFour.StrataFrame.Messaging
             End Using
         End Function
 
-        ''' <summary>The text with {0}, {1}, ... replaced by the item's replacement values.</summary>
+        ''' <summary>The text with {0}, {1}, ... (in RTF \{0\} or \{0}, ...) replaced by the item's replacement values.</summary>
         Public Shared Function ReplaceValues(ByVal text As String, ByVal values As IList(Of Object)) As String
             For i = values.Count - 1 To 0 Step -1
-                text = text.Replace("{" & i & "}", Convert.ToString(values(i)))
+                For Each placeholder In {"\{" & i & "\}", "\{" & i & "}", "{" & i & "}"}
+                    text = text.Replace(placeholder, Convert.ToString(values(i)))
+                Next
             Next
             Return text
         End Function
