@@ -423,15 +423,23 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         ''' <summary>A new list selects its first item by itself; the bound field keeps its value and is shown again.</summary>
         Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+            ListChanged(Sub() MyBase.OnDataSourceChanged(e))
+        End Sub
+
+        Protected Overrides Sub OnValueMemberChanged(ByVal e As EventArgs)
+            ListChanged(Sub() MyBase.OnValueMemberChanged(e))
+        End Sub
+
+        Private Sub ListChanged(ByVal raise As Action)
             Dim wasPopulating = Populating
             Populating = True
             Try
-                MyBase.OnDataSourceChanged(e)
+                raise()
             Finally
                 Populating = wasPopulating
             End Try
             Dim bo = TryCast(BusinessObject, BusinessLayer)
-            If bo IsNot Nothing AndAlso Not Populating Then bo.RefreshBoundControls()
+            If bo IsNot Nothing AndAlso Not Populating AndAlso DataSource IsNot Nothing AndAlso ValueMember.Length > 0 Then bo.RefreshBoundControls()
         End Sub
 
         ''' <summary>Fills the list as PopulationType says; a combo with nothing to fill from is left as it is.</summary>
