@@ -234,4 +234,56 @@ Public Class TranslationTests
         End Using
     End Sub
 
+    ''' <summary>A package as the export writes it: the project's items in English, each marked complete with the new text.</summary>
+    Private Shared Function WritePackage(ByVal projectPk As Integer, ByVal newText As String) As String
+        Dim folder = NewFolder()
+        Using items As New MessageItemsBO, project As New MessageTranslationProjectsBO
+            items.FillAll(projectPk, 1033)
+            items.CurrentDataTable.Columns.Add("msg_new_title", GetType(String))
+            items.CurrentDataTable.Columns.Add("msg_new_text", GetType(String))
+            items.CurrentDataTable.Columns.Add("msg_new_complete", GetType(Boolean))
+            For Each row As DataRow In items.CurrentDataTable.Rows
+                row("msg_new_title") = ""
+                row("msg_new_text") = newText
+                row("msg_new_complete") = True
+            Next
+            items.CurrentDataTable.WriteXml(Path.Combine(folder, "MessageItems.xml"), XmlWriteMode.WriteSchema, True)
+            project.Add()
+            project.mtp_tocodepage = 1031
+            project.CurrentDataTable.WriteXml(Path.Combine(folder, "MessageTranslationProject.xml"), XmlWriteMode.WriteSchema, True)
+        End Using
+        Dim package As New MicroFour.StrataFrame.IO.Compression.PackageFile(Path.Combine(folder, "Rules.TPE"), True, True, "Translations")
+        package.AddFile(Path.Combine(folder, "MessageTranslationProject.xml"))
+        package.AddFile(Path.Combine(folder, "MessageItems.xml"))
+        package.Close()
+        Return Path.Combine(folder, "Rules.TPE")
+    End Function
+
+    <Fact>
+    Public Sub ImportRefusesAMissingFileAndListsTheRulesAPackageBreaks()
+        Dim messagePk, valuePk As Integer
+        Dim projectPk = SampleProject(messagePk, valuePk)
+        Dim package = WritePackage(projectPk, "")
+        Dim rules As String() = Nothing
+        OnUiThread(Sub()
+                       Dim main As New MessageMain()
+                       main.Show()
+                       WhenOpens(Of TranslationImportPackage)(
+                           Sub(wizard)
+                               Click(wizard, "Next >")
+                               wizard.txtPackageFile.Text = package & ".missing"
+                               Click(wizard, "Finish")
+                               Assert.True(InfoBoxShown("Invalid File Specified"))
+                               wizard.txtPackageFile.Text = package
+                               Click(wizard, "Finish")
+                               WaitUntil(Function() wizard.lstRules.Items.Count > 0, 30)
+                               Assert.Equal("Failed", wizard.tdComplete.Items("Result").Value)
+                               rules = wizard.lstRules.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & ":" & i.SubItems(1).Text).ToArray()
+                               wizard.Close()
+                           End Sub)
+                       main.cmi_Translate_Import.PerformClick()
+                   End Sub)
+        Assert.Equal({"Caption:msg_text", "Greeting:msg_text"}, rules.OrderBy(Function(r) r).ToArray())
+    End Sub
+
 End Class
