@@ -19,7 +19,6 @@ Namespace MicroFour.StrataFrame.Application
 
     Public Class UnhandledExceptionFoundEventArgs
         Inherits EventArgs
-        Public Property Exception As Exception
     End Class
 
     Public NotInheritable Class StrataFrameApplication
@@ -54,7 +53,7 @@ Namespace MicroFour.StrataFrame.Application
         End Sub
 
         Private Shared Sub HandleException(ByVal ex As Exception)
-            RaiseEvent UnhandledExceptionFound(New UnhandledExceptionFoundEventArgs With {.Exception = ex})
+            RaiseEvent UnhandledExceptionFound(New UnhandledExceptionFoundEventArgs())
             ShowRedExceptionDialog(ex)
         End Sub
 

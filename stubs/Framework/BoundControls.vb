@@ -8,7 +8,7 @@ Imports MicroFour.StrataFrame.UI
 Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
     ''' <summary>What every bound control keeps: the business object, the field and how it binds.</summary>
-    Public Class BindingSettings
+    Friend Class BindingSettings
         Private ReadOnly _Owner As IBusinessBindable
         Private _BusinessObject As BusinessLayerBase
 

@@ -110,7 +110,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Public Property RegistryRepositoryKey As String = ""
 
         ''' <summary>The business objects of this form, parents before their children.</summary>
-        Public Function BusinessObjects() As List(Of BusinessLayer)
+        Friend Function BusinessObjects() As List(Of BusinessLayer)
             Dim found As New List(Of BusinessLayer)
             Dim type = Me.GetType()
             While type IsNot GetType(StandardForm)

@@ -121,7 +121,7 @@ Namespace MicroFour.StrataFrame.Messaging
         End Function
 
         ''' <summary>The text with {0}, {1}, ... (in RTF \{0\} or \{0}, ...) replaced by the item's replacement values.</summary>
-        Public Shared Function ReplaceValues(ByVal text As String, ByVal values As IList(Of Object)) As String
+        Friend Shared Function ReplaceValues(ByVal text As String, ByVal values As IList(Of Object)) As String
             For i = values.Count - 1 To 0 Step -1
                 For Each placeholder In {"\{" & i & "\}", "\{" & i & "}", "{" & i & "}"}
                     text = text.Replace(placeholder, Convert.ToString(values(i)))
