@@ -364,7 +364,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             RaiseEvent BodyHidden()
         End Sub
 
-        Public Sub RestoreBody()
+        Private Sub RestoreBody()
             If Not _BodyHidden Then Return
             _BodyHidden = False
             Height = _BodyHeight
