@@ -1,5 +1,6 @@
 ''' <summary>The rules of 002's business objects, on the real database.</summary>
 Public Class BusinessObjectsTests
+    Inherits DatabaseTests
 
     Private Shared Function Rules(ByVal bo As MicroFour.StrataFrame.Business.BusinessLayer) As String()
         Return bo.BrokenRules.Select(Function(r) r.FieldName & ": " & r.Description).ToArray()

@@ -4,6 +4,7 @@ Imports ListView = System.Windows.Forms.ListView
 
 ''' <summary>The jobs of the project editor (MessageEditor), opened as MessageMain opens it.</summary>
 Public Class EditorTests
+    Inherits DatabaseTests
 
     ''' <summary>A project in English and German with messages and text values in both.</summary>
     Private Shared Function SampleProject() As Integer

@@ -53,3 +53,13 @@ Public Module Fixtures
     End Function
 
 End Module
+
+''' <summary>Tests on the database: the data source is set as the program's start sets it, from the tests' config.</summary>
+Public MustInherit Class DatabaseTests
+
+    Shared Sub New()
+        ConnectionManager.AddRequiredDataSourceItem("", "SQL Connection", DataSourceTypeOptions.SqlDataSource, "StrataFrame", "")
+        ConnectionManager.SetConnections()
+    End Sub
+
+End Class

@@ -4,6 +4,7 @@ Imports ListView = System.Windows.Forms.ListView
 
 ''' <summary>The jobs of SFMessaging's main window, projects and languages, through the forms as MessageMain opens them.</summary>
 Public Class MainWindowTests
+    Inherits DatabaseTests
 
     Private Shared Function OpenMain() As MessageMain
         Dim main As New MessageMain()
@@ -180,19 +181,39 @@ Public Class MainWindowTests
                    End Sub)
     End Sub
 
-    <Fact>
-    Public Sub StartShowsTheMainWindow()
-        Dim exe = New Uri(GetType(MessageMain).Assembly.CodeBase).LocalPath
-        Using program = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
-            Try
-                Dim search = Process.Start(New ProcessStartInfo("xdotool", "search --sync --onlyvisible --name ""Messaging Editor""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Assert.True(search.WaitForExit(30000))
-                Assert.NotEmpty(search.StandardOutput.ReadToEnd().Trim())
-                Assert.False(program.HasExited)
-            Finally
-                program.Kill()
-            End Try
+    ''' <summary>Runs xdotool with the arguments and returns what it printed; fails after 30 seconds.</summary>
+    Private Shared Function XdoTool(ByVal arguments As String) As String
+        Using tool = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output = tool.StandardOutput.ReadToEndAsync()
+            If Not tool.WaitForExit(30000) Then tool.Kill()
+            Return output.Result.Trim()
         End Using
+    End Function
+
+    <Fact>
+    Public Sub StartAsksForTheConnectionWhenNoneIsStoredKeepsItAndShowsTheMainWindow()
+        Dim exe = New Uri(GetType(MessageMain).Assembly.CodeBase).LocalPath
+        Dim configFile = exe & ".config"
+        Dim original = File.ReadAllText(configFile)
+        Dim connection = System.Configuration.ConfigurationManager.ConnectionStrings("StrataFrame").ConnectionString
+        File.WriteAllText(configFile, "<?xml version=""1.0"" encoding=""utf-8""?><configuration></configuration>")
+        Try
+            Using program = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
+                Try
+                    Assert.NotEmpty(XdoTool("search --sync --onlyvisible --name ""StrataFrame Data Store"""))
+                    Assert.Empty(XdoTool("search --onlyvisible --name ""Messaging Editor"""))
+                    XdoTool("type --delay 5 """ & connection & """")
+                    XdoTool("key Return")
+                    Assert.NotEmpty(XdoTool("search --sync --onlyvisible --name ""Messaging Editor"""))
+                    Assert.Contains(connection, File.ReadAllText(configFile))
+                    Assert.False(program.HasExited)
+                Finally
+                    program.Kill()
+                End Try
+            End Using
+        Finally
+            File.WriteAllText(configFile, original)
+        End Try
     End Sub
 
     <Fact>
@@ -201,11 +222,10 @@ Public Class MainWindowTests
         Dim original = File.ReadAllText(configFile)
         Try
             OnUiThread(Sub()
-                           GetType(AppMain).GetMethod("SetDataSources", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
                            Dim main = OpenMain()
                            ClickLink(main, "tlmActions", "Repository")
                            Dim changed = ""
-                           WhenWindowOpens(Function(f) f.Text = "StrataFrame Data Store", Sub(dialog)
+                           WhenWindowOpens(Function(f) Descendants(f).OfType(Of TextBox)().Any(Function(b) b.Text.StartsWith("Server=")), Sub(dialog)
                                                                                                 Dim box = Descendants(dialog).OfType(Of TextBox)().Single()
                                                                                                 changed = box.Text & ";Connection Timeout=21"
                                                                                                 box.Text = changed
@@ -213,7 +233,8 @@ Public Class MainWindowTests
                                                                                             End Sub)
                            main.mi_Setup_DatabaseConnection.PerformClick()
                            Assert.Empty(main.MdiChildren)
-                           Assert.Equal(changed, MicroFour.StrataFrame.Data.DataLayer.GetConnectionString("StrataFrame"))
+                           ClickLink(main, "tlmActions", "Repository")
+                           Assert.Equal(CommonRepository(), main.MdiChildren.OfType(Of MessageEditor)().Single().ProjectPk)
                            Assert.Contains("Connection Timeout=21", File.ReadAllText(configFile))
                        End Sub)
         Finally

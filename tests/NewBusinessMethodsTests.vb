@@ -2,6 +2,7 @@ Imports System.IO.Compression
 
 ''' <summary>The business object methods that 003 calls and 002 lacked, on the real database.</summary>
 Public Class NewBusinessMethodsTests
+    Inherits DatabaseTests
 
     Private Shared Function Keys(ByVal bo As MicroFour.StrataFrame.Business.BusinessLayer, ByVal column As String) As String()
         Return bo.CurrentDataTable.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(column))).OrderBy(Function(k) k).ToArray()

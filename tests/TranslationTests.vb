@@ -6,6 +6,7 @@ Imports ListView = System.Windows.Forms.ListView
 
 ''' <summary>The translation jobs of the main window's Translations menu, through the forms as the menu opens them.</summary>
 Public Class TranslationTests
+    Inherits DatabaseTests
 
     ''' <summary>A project in English and German: a message and a text value in English, an old German text value.</summary>
     Private Shared Function SampleProject(ByRef messagePk As Integer, ByRef valuePk As Integer) As Integer

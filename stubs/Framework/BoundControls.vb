@@ -43,8 +43,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Private ReadOnly _Binding As New BindingSettings(Me, "Text")
 
-        Public Property ParentContainer As System.Windows.Forms.ContainerControl
-
         Public Property BindingField As String Implements IBusinessBindable.BindingField
             Get
                 Return _Binding.BindingField

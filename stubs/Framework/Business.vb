@@ -138,7 +138,13 @@ Namespace MicroFour.StrataFrame.Business
                 Dim changed = If(control.GetType().GetEvent(control.BindingProperty & "Changed"), control.GetType().GetEvent("TextChanged"))
                 Dim handler As New EventHandler(AddressOf OnBoundControlChanged)
                 changed.AddEventHandler(control, handler)
-                _Unhook(control) = Sub() changed.RemoveEventHandler(control, handler)
+                ' Mono raises only SelectedIndexChanged when an item of a combo box is picked.
+                Dim combo = TryCast(control, System.Windows.Forms.ComboBox)
+                If combo IsNot Nothing Then AddHandler combo.SelectedIndexChanged, handler
+                _Unhook(control) = Sub()
+                                       changed.RemoveEventHandler(control, handler)
+                                       If combo IsNot Nothing Then RemoveHandler combo.SelectedIndexChanged, handler
+                                   End Sub
             End If
             OnBoundControlAdded(control)
         End Sub
@@ -218,7 +224,9 @@ Namespace MicroFour.StrataFrame.Business
             _Pushing = True
             Try
                 BindingEngine.Push(control, CurrentRow)
-                If ManageUIReadOnlyState AndAlso Not control.IgnoreManageUIReadOnlyState Then control.BindingEditable = EditingState <> BusinessEditingState.Idle AndAlso CurrentRow IsNot Nothing
+                If Not control.IgnoreManageUIReadOnlyState AndAlso Not String.IsNullOrEmpty(control.BindingField) Then
+                    control.BindingEditable = Not ManageUIReadOnlyState OrElse (EditingState <> BusinessEditingState.Idle AndAlso CurrentRow IsNot Nothing)
+                End If
             Finally
                 _Pushing = wasPushing
             End Try
@@ -327,7 +335,18 @@ Namespace MicroFour.StrataFrame.Business
 
         Public Property ParentContainer As System.Windows.Forms.ContainerControl
         Public Property SynchronizingObject As ISynchronizeInvoke
-        Public Property ManageUIReadOnlyState As Boolean = True
+        Private _ManageUIReadOnlyState As Boolean = True
+
+        ''' <summary>True: bound controls are editable only while adding or editing; False: always.</summary>
+        Public Property ManageUIReadOnlyState As Boolean
+            Get
+                Return _ManageUIReadOnlyState
+            End Get
+            Set(ByVal value As Boolean)
+                _ManageUIReadOnlyState = value
+                RefreshBoundControls()
+            End Set
+        End Property
         Public Property UpdateConcurrencyType As ConcurrencyTypeOptions
 
         ''' <summary>New rows take their foreign key from this object's current row.</summary>

@@ -52,7 +52,24 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Public Property DefaultSortColumn As Integer
         Public Property ChildForm As ChildFormDialog
         Public Property AutoNavigateToSelectedRecord As Boolean
+
+        Private _BusinessObject As BusinessLayer
+
+        ''' <summary>The record the selected row navigates to; a filled list is filled again when it saves (new keys).</summary>
         Public Property BusinessObject As BusinessLayer
+            Get
+                Return _BusinessObject
+            End Get
+            Set(ByVal value As BusinessLayer)
+                If _BusinessObject IsNot Nothing Then RemoveHandler _BusinessObject.AfterSave, AddressOf BusinessObjectSaved
+                _BusinessObject = value
+                If value IsNot Nothing Then AddHandler value.AfterSave, AddressOf BusinessObjectSaved
+            End Set
+        End Property
+
+        Private Sub BusinessObjectSaved(ByVal e As MicroFour.StrataFrame.Data.AfterSaveUndoEventArgs)
+            If Items.Count > 0 Then Requery()
+        End Sub
 
         Public Property AddObject As Object
             Get
@@ -591,6 +608,14 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Public Sub New()
             MyBase.New()
         End Sub
+
+        ''' <summary>Mono lays a text box item out at its preferred width, 0; the width it was given is kept as its least.</summary>
+        Protected Overrides Sub OnLayout(ByVal e As System.Windows.Forms.LayoutEventArgs)
+            For Each box In Items.OfType(Of System.Windows.Forms.ToolStripTextBox)()
+                If box.Control.MinimumSize.Width = 0 AndAlso box.Control.Width > 0 Then box.Control.MinimumSize = New Size(box.Control.Width, 0)
+            Next
+            MyBase.OnLayout(e)
+        End Sub
     End Class
 
     Public Class ThemedStatusStrip
@@ -608,6 +633,18 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Inherits System.Windows.Forms.SplitContainer
         Public Property DrawFlat As Boolean
         Public Property TickMarks As Boolean
+
+        ''' <summary>
+        ''' Mono scales the panels' controls of a split container that sits on the form itself, but
+        ''' only moves one that sits in a panel; that one scales its panels' controls here.
+        ''' </summary>
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As System.Windows.Forms.BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            If specified <> System.Windows.Forms.BoundsSpecified.Location OrElse TypeOf Parent Is System.Windows.Forms.ContainerControl Then Return
+            For Each child In Panel1.Controls.Cast(Of System.Windows.Forms.Control)().Concat(Panel2.Controls.Cast(Of System.Windows.Forms.Control)()).ToList()
+                child.Scale(factor)
+            Next
+        End Sub
     End Class
 
     ''' <summary>Bold, italic and underline buttons for the rich text box that has the focus.</summary>

@@ -9,8 +9,6 @@ Namespace MicroFour.StrataFrame.Data
     Public Enum SaveUndoResult
         Success = 0
         FailedValidation = 1
-        AbortedByEvent = 2
-        CompletedWithExceptions = 3
     End Enum
 
     Public Enum ConcurrencyTypeOptions
@@ -36,9 +34,8 @@ Namespace MicroFour.StrataFrame.Data
     End Class
 
     ''' <summary>
-    ''' Runs commands against the data source that a business object names by its Database key.
-    ''' The connection string of a key is the one registered through ConnectionManager, else the
-    ''' program's config entry of that name.
+    ''' Runs commands against the data source that a business object names by its Database key,
+    ''' with the connection string that ConnectionManager set for that key.
     ''' </summary>
     Public NotInheritable Class DataLayer
 
@@ -48,10 +45,8 @@ Namespace MicroFour.StrataFrame.Data
         Public Shared ReadOnly DataSources As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
 
         Public Shared Function GetConnectionString(ByVal key As String) As String
-            If DataSources.ContainsKey(key) Then Return DataSources(key)
-            Dim setting = System.Configuration.ConfigurationManager.ConnectionStrings(key)
-            If setting Is Nothing Then Throw New InvalidOperationException("No connection string named " & key & " is configured.")
-            Return setting.ConnectionString
+            If Not DataSources.ContainsKey(key) Then Throw New InvalidOperationException("No connection string is set for the data source " & key & ".")
+            Return DataSources(key)
         End Function
 
         Public Shared Function OpenConnection(ByVal key As String) As MySqlConnection

@@ -270,10 +270,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Public Property ParentForm As System.Windows.Forms.ContainerControl
         Public ReadOnly Property BusinessObjectTranslations As New BusinessObjectTranslationCollection
 
-        Public Function ShowDialog() As System.Windows.Forms.DialogResult
-            Return ShowDialog(New Object() {})
-        End Function
-
         Public Function ShowDialog(ByVal args As Object()) As System.Windows.Forms.DialogResult
             Return ShowDialog(args, Nothing)
         End Function

@@ -152,7 +152,6 @@ Namespace MicroFour.StrataFrame.Win32.Fusion
     End Enum
 
     Public Enum AssemblyCommitFlags
-        [Default]
         Force
     End Enum
 

@@ -43,6 +43,3 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     End Class
 
 End Namespace
-
-Namespace MicroFour.StrataFrame.Resources
-End Namespace

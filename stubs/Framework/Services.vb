@@ -229,14 +229,17 @@ Namespace MicroFour.StrataFrame.Data
             If Not _Required.Contains(dataSourceKey) Then _Required.Add(dataSourceKey)
         End Sub
 
-        ''' <summary>Sets each required data source to its connection string (from the program's config, or as last changed).</summary>
+        ''' <summary>
+        ''' Sets each required data source to its connection string (from the program's config, or as
+        ''' last changed); when one has none, the user enters it first.
+        ''' </summary>
         Public Shared Sub SetConnections()
             For Each key In _Required
-                If Not _Connections.ContainsKey(key) Then
-                    Dim setting = System.Configuration.ConfigurationManager.ConnectionStrings(key)
-                    If setting Is Nothing Then Continue For
-                    _Connections(key) = setting.ConnectionString
-                End If
+                Dim setting = System.Configuration.ConfigurationManager.ConnectionStrings(key)
+                If Not _Connections.ContainsKey(key) AndAlso setting IsNot Nothing Then _Connections(key) = setting.ConnectionString
+            Next
+            If _Required.Any(Function(key) Not _Connections.ContainsKey(key)) Then ShowAvailableConnectionStrings()
+            For Each key In _Required.Where(Function(k) _Connections.ContainsKey(k))
                 DataLayer.DataSources(key) = _Connections(key)
             Next
         End Sub
@@ -248,7 +251,7 @@ Namespace MicroFour.StrataFrame.Data
                 Dim boxes As New Dictionary(Of String, System.Windows.Forms.TextBox)
                 For i = 0 To _Required.Count - 1
                     dialog.Controls.Add(New System.Windows.Forms.Label With {.Text = _Required(i) & ":", .Location = New Point(10, 10 + 50 * i), .AutoSize = True})
-                    boxes(_Required(i)) = New System.Windows.Forms.TextBox With {.Text = DataLayer.GetConnectionString(_Required(i)), .Location = New Point(10, 28 + 50 * i), .Width = 540}
+                    boxes(_Required(i)) = New System.Windows.Forms.TextBox With {.Text = If(_Connections.ContainsKey(_Required(i)), _Connections(_Required(i)), ""), .Location = New Point(10, 28 + 50 * i), .Width = 540}
                     dialog.Controls.Add(boxes(_Required(i)))
                 Next
                 Dim ok As New System.Windows.Forms.Button With {.Text = "OK", .DialogResult = System.Windows.Forms.DialogResult.OK, .Location = New Point(390, dialog.ClientSize.Height - 34)}

@@ -57,8 +57,6 @@ Namespace MicroFour.StrataFrame.UI
     End Enum
 
     Public Enum WizardNavigationButtons
-        BackButton
-        NextButton
         FinishButton
         Cancel
     End Enum
@@ -179,7 +177,4 @@ Namespace MicroFour.StrataFrame.UI
         Public ReadOnly Property FormatColumns As New ListViewPopulationColumnCollection
     End Class
 
-End Namespace
-
-Namespace MicroFour.StrataFrame.UI.ListViewUtilities
 End Namespace

@@ -1,5 +1,5 @@
 ' Stand-in for the application framework's wizard (MicroFour.StrataFrame.UI.Windows.Forms): pages
-' shown one at a time under a header, with Back, Next, Finish and Cancel buttons and a progress
+' shown one at a time, with Back, Next, Finish and Cancel buttons and a progress
 ' list of steps.
 Imports System.ComponentModel
 Imports MicroFour.StrataFrame.UI
@@ -88,8 +88,8 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Inherits System.Windows.Forms.Control
         Implements ISupportInitialize
 
-        Private ReadOnly _Header As New GradientFormHeader With {.Dock = System.Windows.Forms.DockStyle.Top, .Height = 60}
-        Private ReadOnly _Footer As New System.Windows.Forms.FlowLayoutPanel With {.Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 40, .FlowDirection = System.Windows.Forms.FlowDirection.RightToLeft, .Padding = New System.Windows.Forms.Padding(6)}
+        ''' <summary>The pages carry their own titles and are designed 45 px shorter than the wizard: the buttons' bar.</summary>
+        Private ReadOnly _Footer As New System.Windows.Forms.FlowLayoutPanel With {.Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 45, .FlowDirection = System.Windows.Forms.FlowDirection.RightToLeft, .Padding = New System.Windows.Forms.Padding(6)}
         Private ReadOnly _Back As New System.Windows.Forms.Button With {.Text = "< &Back"}
         Private ReadOnly _Next As New System.Windows.Forms.Button With {.Text = "&Next >"}
         Private ReadOnly _Finish As New System.Windows.Forms.Button With {.Text = "&Finish"}
@@ -109,7 +109,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             _Footer.Controls.AddRange(New System.Windows.Forms.Control() {_Cancel, _Finish, _Next, _Back})
             MyBase.Controls.Add(Body)
             MyBase.Controls.Add(_Footer)
-            MyBase.Controls.Add(_Header)
             AddHandler _Back.Click, Sub() Move(-1)
             AddHandler _Next.Click, Sub() Move(1)
             AddHandler _Finish.Click, Sub() RaiseEvent FinishClicked()
@@ -173,16 +172,13 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             For Each other In PageCollection
                 other.Visible = other Is page
             Next
-            _Header.Title = If(page.PageDescription.Length > 0, page.PageDescription, DefaultHeaderTitle)
-            _Header.DetailText = DefaultHeaderDetailText
-            _Header.HeaderImage = DefaultHeaderImage
             If _ProgressIndicator IsNot Nothing Then _ProgressIndicator.ActiveKey = page.ProgressIndicatorItemKey
             UpdateButtons()
             page.Activate()
         End Sub
 
         Public Sub SetNavigationButtonStatus(ByVal button As WizardNavigationButtons, ByVal status As WizardNavigationButtonStatus)
-            Dim target = If(button = WizardNavigationButtons.Cancel, _Cancel, If(button = WizardNavigationButtons.FinishButton, _Finish, If(button = WizardNavigationButtons.NextButton, _Next, _Back)))
+            Dim target = If(button = WizardNavigationButtons.Cancel, _Cancel, _Finish)
             target.Enabled = status <> WizardNavigationButtonStatus.Disabled
         End Sub
 
