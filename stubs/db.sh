@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
 # Stand-in for SQL Server: starts or stops a private MariaDB server (own data folder, 127.0.0.1,
 # own port) in the SQL Server-like settings the code needs, and loads the project's schema
-# (002_SFMessaging/src/SFMessaging.sql) into the database dbo when the data folder is new.
+# (002_SFMessaging/src/SFMessaging.sql) into a new database dbo when the data folder is new or
+# the schema changed since it was loaded.
 # Use: stubs/db.sh start | stop.   SFM_DB_DIR and SFM_DB_PORT move it.
 set -eu
 here=$(cd "$(dirname "$0")" && pwd)
@@ -26,10 +27,15 @@ start)
     fi
     mariadbd "${server[@]}" >"$dir/server.log" 2>&1 &
     for _ in $(seq 60); do client -e "SELECT 1" >/dev/null 2>&1 && break; sleep 0.5; done
+    schema="$here/../002_SFMessaging/src/SFMessaging.sql"
     if [ "$fresh" = 1 ]; then
-        client -e "CREATE DATABASE dbo; CREATE USER 'sfmessaging'@'127.0.0.1' IDENTIFIED BY 'sfmessaging';
+        client -e "CREATE USER 'sfmessaging'@'127.0.0.1' IDENTIFIED BY 'sfmessaging';
                    GRANT ALL ON dbo.* TO 'sfmessaging'@'127.0.0.1';"
-        client dbo <"$here/../002_SFMessaging/src/SFMessaging.sql"
+    fi
+    if ! cmp -s "$schema" "$dir/schema.sql"; then
+        client -e "DROP DATABASE IF EXISTS dbo; CREATE DATABASE dbo;"
+        client dbo <"$schema"
+        cp "$schema" "$dir/schema.sql"
     fi
     ;;
 stop)

@@ -1,5 +1,6 @@
--- The messaging database: the five tables that the business objects map, the procedure that
--- MessageEditor loads a project with, and the common message repository (prj_type 1).
+-- The messaging database: the five tables that the business objects map (a project's languages,
+-- items and translation projects, and a translation project's items, go with their parent), the
+-- procedure that MessageEditor loads a project with, and the common message repository (prj_type 1).
 -- Written for MariaDB started with sql_mode MSSQL and lower_case_table_names 1 (stubs/db.sh),
 -- in the database dbo, so [dbo].[Table] names in the code resolve.
 
@@ -24,7 +25,8 @@ CREATE TABLE MessageLanguages (
     lng_baselanguage BOOLEAN NOT NULL DEFAULT FALSE,
     lng_created DATETIME NOT NULL,
     lng_EventId INT NOT NULL DEFAULT 0,
-    lng_SpellerLanguage INT NOT NULL DEFAULT 0
+    lng_SpellerLanguage INT NOT NULL DEFAULT 0,
+    FOREIGN KEY (lng_prj_pk) REFERENCES MessageProjects (prj_pk) ON DELETE CASCADE
 ) DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE MessageItems (
@@ -47,7 +49,8 @@ CREATE TABLE MessageItems (
     msg_modified DATETIME NOT NULL,
     msg_Category VARCHAR(255) NOT NULL DEFAULT '',
     msg_IsTranslated BOOLEAN NOT NULL DEFAULT FALSE,
-    KEY ix_msg_project (msg_prj_pk, msg_language)
+    KEY ix_msg_project (msg_prj_pk, msg_language),
+    FOREIGN KEY (msg_prj_pk) REFERENCES MessageProjects (prj_pk) ON DELETE CASCADE
 ) DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE MessageTranslationProjects (
@@ -56,7 +59,8 @@ CREATE TABLE MessageTranslationProjects (
     mtp_title VARCHAR(512) NOT NULL,
     mtp_fromcodepage INT NOT NULL,
     mtp_tocodepage INT NOT NULL,
-    mtp_created DATETIME NOT NULL
+    mtp_created DATETIME NOT NULL,
+    FOREIGN KEY (mtp_prj_pk) REFERENCES MessageProjects (prj_pk) ON DELETE CASCADE
 ) DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE MessageTranslationItems (
@@ -64,7 +68,8 @@ CREATE TABLE MessageTranslationItems (
     mti_mtp_pk INT NOT NULL,
     mti_msg_pk INT NOT NULL,
     mti_category VARCHAR(512) NOT NULL DEFAULT '',
-    mti_created DATETIME NOT NULL
+    mti_created DATETIME NOT NULL,
+    FOREIGN KEY (mti_mtp_pk) REFERENCES MessageTranslationProjects (mtp_pk) ON DELETE CASCADE
 ) DEFAULT CHARSET=utf8mb4;
 
 DELIMITER //

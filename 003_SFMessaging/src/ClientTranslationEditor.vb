@@ -57,10 +57,11 @@ Public Class ClientTranslationEditor
     ''' Mails the package with the return e-mail settings it carries.
     ''' </summary>
     Private Sub SendPackage(ByVal project As DataRow)
-        Using mail As New System.Net.Mail.MailMessage(CStr(project("mtp_SMTPFromAddress")), CStr(project("mtp_SMTPToAddress")))
+        ' The attachment holds the package file open until it is disposed.
+        Using mail As New System.Net.Mail.MailMessage(CStr(project("mtp_SMTPFromAddress")), CStr(project("mtp_SMTPToAddress"))), package As New System.Net.Mail.Attachment(MessageItemsForTranslations.PackageFile)
             mail.Subject = "Translation Package: " & CStr(project("mtp_title"))
             mail.Body = "The translated package is attached."
-            mail.Attachments.Add(New System.Net.Mail.Attachment(MessageItemsForTranslations.PackageFile))
+            mail.Attachments.Add(package)
             Using client As New System.Net.Mail.SmtpClient(CStr(project("mtp_SMTPServer")), CInt(project("mtp_SMTPPort")))
                 client.EnableSsl = CBool(project("mtp_SMTPSSL"))
                 If CStr(project("mtp_SMTPUser")).Length > 0 Then

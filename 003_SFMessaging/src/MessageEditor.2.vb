@@ -216,6 +216,11 @@ Partial Public Class MessageEditor
         e.Parameters(1).Value = MessageItemType.Message
     End Sub
 
+    Private Sub cboTitle_ListPopulating(ByVal e As ListPopulatingEventArgs) Handles cboTitle.ListPopulating
+        e.Parameters(0).Value = _ProjectPk
+        e.Parameters(1).Value = MessageItemType.Message
+    End Sub
+
     Private Sub cboTextValueCategory_ListPopulating(ByVal e As ListPopulatingEventArgs) Handles cboTextValueCategory.ListPopulating
         e.Parameters(0).Value = _ProjectPk
         e.Parameters(1).Value = MessageItemType.Text
@@ -260,8 +265,9 @@ Partial Public Class MessageEditor
     End Sub
 
     Private Sub MessageLanguages_AfterSave(e As MicroFour.StrataFrame.Data.AfterSaveUndoEventArgs) Handles MessageLanguages.AfterSave
-        ' Saving languages rebuilds the tree so language folders match the saved list.
+        ' Saving languages rebuilds the tree and the language lists so they match the saved list.
         LoadTreeView()
+        LoadLanguagesCombo()
     End Sub
 
     Private Sub MessageLanguages_IsDirtyChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MessageLanguages.IsDirtyChanged

@@ -523,6 +523,7 @@ Partial Class MessageEditor
         Select Case nodeDetails.ItemType
             Case NodeDetailType.MessageItem
                 cboCategory.Requery()
+                cboTitle.Requery()
                 If MessageItems.NavigateToPrimaryKey(nodeDetails.Primarykey) = True Then
                     pmEditor.SetActivePage(PageItemEditor)
                     txtKey.Focus()

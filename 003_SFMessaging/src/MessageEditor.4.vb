@@ -179,11 +179,12 @@ Partial Public Class MessageEditor
         End If
 
         If Not MessageItems.IsEmpty Then
-            ' The tree is rebuilt only when key, event, category or title differ from their
-            ' original values, since those fields place and label nodes. The Original row version
+            ' The tree is rebuilt only when key, event, language, category or title differ from
+            ' their original values, since those fields place and label nodes. The Original row version
             ' must exist and these columns must not be null.
             reloadItem = (CStr(MessageItems.CurrentRow("msg_Key", DataRowVersion.Original)).Equals(CStr(MessageItems.CurrentRow("msg_Key", DataRowVersion.Current))) AndAlso
                           CInt(MessageItems.CurrentRow("msg_Event", DataRowVersion.Original)).Equals(CInt(MessageItems.CurrentRow("msg_Event", DataRowVersion.Current))) AndAlso
+                          CInt(MessageItems.CurrentRow("msg_language", DataRowVersion.Original)).Equals(CInt(MessageItems.CurrentRow("msg_language", DataRowVersion.Current))) AndAlso
                           CStr(MessageItems.CurrentRow("msg_Category", DataRowVersion.Original)).Equals(CStr(MessageItems.CurrentRow("msg_Category", DataRowVersion.Current))) AndAlso
                           CStr(MessageItems.CurrentRow("msg_Title", DataRowVersion.Original)).Equals(CStr(MessageItems.CurrentRow("msg_Title", DataRowVersion.Current)))) = False
         End If
@@ -350,25 +351,27 @@ Partial Public Class MessageEditor
     End Sub
 
     Private Sub UndoChanges()
-        ' Requires a selected node; with none this throws before anything is undone.
-        Dim selectedNode As NodeDetail = DirectCast(tvMessages.SelectedNode.Tag, NodeDetail)
+        ' With no selected node there is nothing to reselect after the undo.
+        Dim isNodeSelected As Boolean = tvMessages.SelectedNode IsNot Nothing
+        Dim selectedNode As New NodeDetail
+        If isNodeSelected Then selectedNode = DirectCast(tvMessages.SelectedNode.Tag, NodeDetail)
 
         MessageItems.Undo()
         MessageLanguages.Undo()
         MessageProjects.Undo()
 
         ' The tree is not rebuilt after the undo, only the previous item is reselected.
-        SelectTreeItem(tvMessages.Nodes, selectedNode)
+        If isNodeSelected Then SelectTreeItem(tvMessages.Nodes, selectedNode)
 
         SetObjectStates()
     End Sub
 
     Private Sub WriteRegistry()
-        Dim selectedLang As Integer = 0
+        Dim selectedLang As Integer = _LastSearchLanguage
         For Each toolItem As ToolStripMenuItem In mi_Search_Languages.DropDownItems
-            ' 0 means all languages. It is written when nothing is checked, or when All Languages
-            ' is checked and comes before any other checked entry. Otherwise the last checked
-            ' language wins.
+            ' The language last chosen (or read at open) is written when nothing is checked, or
+            ' when All Languages is checked and comes before any other checked entry. Otherwise
+            ' the last checked language wins.
             If toolItem Is mi_Languages_AllLanguages AndAlso toolItem.Checked Then
                 Exit For
             End If
