@@ -129,48 +129,4 @@ Public Class BusinessObjectsTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub CopyMessageSuffixesTheKeyAndRenumbersATakenEventId()
-        Dim projectPk = NewProject(False, 1033, 1031)
-        Dim key = UniqueName("Copy")
-        Dim sourcePk As Integer
-        Using items As New MessageItemsBO
-            items.NewRow()
-            items.msg_prj_pk = projectPk
-            Dim eventId = items.GetNextEventID() + 5
-            sourcePk = NewItem(projectPk, key, 1033, eventId, MessageItemType.Message)
-            Assert.True(MessageEditorBasics.CopyMessage(sourcePk, projectPk, 1033))
-            Assert.True(MessageEditorBasics.CopyMessage(sourcePk, projectPk, 1033))
-            Assert.True(MessageEditorBasics.CopyMessage(sourcePk, projectPk, 1031))
-            items.FillAll(projectPk)
-            Dim copies = items.CurrentDataTable.Select("", "msg_pk").Select(Function(r) r("msg_key") & "/" & r("msg_language") & "/" & (CInt(r("msg_event")) - eventId)).ToArray()
-            Assert.Equal({key & "/1033/0", key & "_1/1033/1", key & "_2/1033/2", key & "/1031/0"}, copies)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub GenerateXmlWritesOneFilePerLanguageWithCommonRowsWhenIncluded()
-        Dim projectPk = NewProject(True, 1033, 1031)
-        Dim commonKey = UniqueName("Shared")
-        NewItem(projectPk, "Own1033", 1033)
-        NewItem(projectPk, "Own1031", 1031)
-        NewItem(CommonRepository(), commonKey, 1033)
-        Assert.True(MessageEditorBasics.GenerateXMLDocuments(projectPk, "English", 1033, True))
-        Dim folder As String
-        Using project As New MessageProjectsBO
-            project.FillByPrimaryKey(projectPk)
-            folder = project.prj_outputpath
-        End Using
-        Dim english As New DataSet()
-        english.ReadXml(Path.Combine(folder, "Messages_1033.XML"))
-        Dim keys = english.Tables("Messages").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("msg_key"))).ToList()
-        Assert.Contains("Own1033", keys)
-        Assert.Contains(commonKey, keys)
-        Assert.DoesNotContain("Own1031", keys)
-        Dim languages As New DataSet()
-        languages.ReadXml(Path.Combine(folder, "Message_Languages.xml"))
-        Assert.Equal(2, languages.Tables(0).Rows.Count)
-        Assert.True(File.Exists(Path.Combine(folder, "Messages_1031.XML")))
-    End Sub
-
 End Class

@@ -65,12 +65,21 @@ Public Class EditorTests
                             End Sub)
     End Sub
 
+    ''' <summary>Picks the entry with this text from the drop-down list, as a user's pick does.</summary>
+    Private Shared Sub PickItem(ByVal combo As System.Windows.Forms.ComboBox, ByVal text As String)
+        Dim index = combo.FindStringExact(text)
+        Assert.True(index >= 0, text & " is not in the list")
+        combo.SelectedIndex = index
+    End Sub
+
     <Fact>
     Public Sub MessageIsEditedSavedUndoneAndADuplicateKeyIsRefused()
         Dim projectPk = SampleProject()
+        NewItem(projectPk, "Other", 1033, 503, MessageItemType.Message, category:="Warnings", title:="Second Title")
         OnEditor(projectPk, Sub(editor)
                                 editor.tvMessages.SelectedNode = Node(editor, "Messages", "English (United States)", "Errors (2)", "501 - Saved")
-                                Assert.True(editor.PageItemEditor.Visible, String.Join(",", editor.pmEditor.PageCollection.Select(Function(p) p.Name & "=" & p.Visible)) & " selected " & editor.tvMessages.SelectedNode.Text)
+                                Assert.True(editor.PageItemEditor.Visible)
+                                Assert.Equal(CInt(editor.CurrentAutoScaleDimensions.Height), editor.Label6.Height)
                                 Assert.Equal("Saved", editor.txtKey.Text)
                                 Assert.Equal(501D, editor.txtEventID.Value)
                                 Assert.Equal("Errors", editor.cboCategory.Text)
@@ -84,15 +93,22 @@ Public Class EditorTests
                                 Assert.True(editor.Item_Save.Visible)
                                 Assert.Equal("Deleted", editor.txtKey.Text)
                                 editor.txtKey.Text = "Kept"
-                                editor.cboCategory.Text = "Warnings"
+                                editor.Item_Save.PerformClick()
+                                PickItem(editor.cboCategory, "Warnings")
+                                PickItem(editor.cboTitle, "Second Title")
+                                Assert.True(editor.Item_Save.Visible)
                                 editor.Item_Save.PerformClick()
                                 Assert.False(editor.Item_Save.Visible)
                                 Assert.Equal({"502 - Deleted"}, Texts(Node(editor, "Messages", "English (United States)", "Errors (1)").Nodes))
-                                Assert.Equal({"501 - Kept"}, Texts(Node(editor, "Messages", "English (United States)", "Warnings (1)").Nodes))
+                                Assert.Equal({"501 - Kept", "503 - Other"}, Texts(Node(editor, "Messages", "English (United States)", "Warnings (2)").Nodes))
+                                editor.tvMessages.SelectedNode = Node(editor, "Messages", "English (United States)", "Errors (1)", "502 - Deleted")
+                                PickItem(editor.cboLanguage, "German (Germany)")
+                                editor.Item_Save.PerformClick()
+                                Assert.Equal({"501 - Saved", "502 - Deleted"}, Texts(Node(editor, "Messages", "German (Germany)", "Errors (2)").Nodes))
                             End Sub)
         Using items As New MessageItemsBO
             items.FillAll(projectPk, MessageItemType.Message, 1033)
-            Assert.True(items.Seek("msg_key='Kept' AND msg_Category='Warnings'"))
+            Assert.True(items.Seek("msg_key='Kept' AND msg_Category='Warnings' AND msg_title='Second Title'"))
         End Using
     End Sub
 
@@ -110,27 +126,31 @@ Public Class EditorTests
     <Fact>
     Public Sub TextValueIsEditedAndSaved()
         Dim projectPk = SampleProject()
+        NewItem(projectPk, "Other", 1033, title:="Labels")
         OnEditor(projectPk, Sub(editor)
                                 editor.tvMessages.SelectedNode = Node(editor, "Text Values", "English (United States)", "Title (1)", "Caption")
                                 Assert.True(editor.PageTextValue.Visible)
                                 Assert.Equal("Caption", editor.Textbox1.Text)
                                 Assert.Equal("Caption text", editor.txtData.Text)
                                 Assert.Equal("Title", editor.cboTextValueCategory.Text)
+                                Assert.True(editor.txtData.Enabled)
                                 editor.txtData.Text = "New caption"
-                                editor.cboTextValueCategory.Text = "Labels"
+                                PickItem(editor.cboTextValueCategory, "Labels")
                                 editor.Item_Save.PerformClick()
-                                Assert.Equal({"Caption"}, Texts(Node(editor, "Text Values", "English (United States)", "Labels (1)").Nodes))
+                                Assert.Equal({"Caption", "Other"}, Texts(Node(editor, "Text Values", "English (United States)", "Labels (2)").Nodes))
                             End Sub)
         Using items As New MessageItemsBO
             items.FillAll(projectPk, MessageItemType.Text, 1033)
+            Assert.True(items.Seek("msg_key='Caption' AND msg_title='Labels'"))
             Assert.Equal("New caption", items.msg_text)
         End Using
     End Sub
 
     <Fact>
-    Public Sub ProjectSettingsPageSavesAndAnAddedLanguageJoinsTheTree()
+    Public Sub ProjectSettingsPageSavesAndAnAddedLanguageJoinsTheTreeAndTheLists()
         Dim projectPk = SampleProject()
         Dim title = UniqueName("Settings")
+        Dim editable As New List(Of Boolean)
         OnEditor(projectPk, Sub(editor)
                                 editor.tvMessages.SelectedNode = Node(editor, "Project Settings")
                                 Assert.True(editor.PageProjectSettings.Visible)
@@ -138,6 +158,7 @@ Public Class EditorTests
                                 Assert.Equal(2, settings.lstLanguages.Items.Count)
                                 settings.txtName.Text = title
                                 WhenOpens(Of ProjectLanguageDialog)(Sub(child)
+                                                                        editable.Add(child.cboLanguage.Enabled AndAlso Not child.Textbox1.ReadOnly)
                                                                         child.cboLanguage.SelectedValue = 1036
                                                                         Click(child, "OK")
                                                                     End Sub)
@@ -145,17 +166,30 @@ Public Class EditorTests
                                 Assert.True(editor.Item_Save.Visible)
                                 editor.Item_Save.PerformClick()
                                 Assert.Contains("French (France)", Texts(Node(editor, "Messages").Nodes))
+                                Assert.Equal(3, editor.cboLanguage.Items.Count)
+                                settings.lstLanguages.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text.StartsWith("French")).Selected = True
+                                WhenOpens(Of ProjectLanguageDialog)(Sub(child)
+                                                                        editable.Add(CInt(child.cboLanguage.SelectedValue) = 1036)
+                                                                        Click(child, "Cancel")
+                                                                    End Sub)
+                                settings.cmdEdit.PerformClick()
+                                settings.txtName.Text = "Not kept"
+                                editor.Item_Undo.PerformClick()
+                                Assert.Equal(title, settings.txtName.Text)
+                                Assert.False(editor.Item_Save.Visible)
                             End Sub)
+        Assert.Equal({True, True}, editable)
         Assert.Equal(title, New MessageProjectsBO().GetDataTable("SELECT prj_title FROM MessageProjects WHERE prj_pk = " & projectPk).Rows(0)(0))
     End Sub
 
     <Fact>
     Public Sub GenerateGivesTheNextEventIdAndTestShowsTheMessageWithTestValues()
         Dim projectPk = SampleProject()
+        NewItem(projectPk, "Highest", 1031, 8800000, MessageItemType.Message)
         OnEditor(projectPk, Sub(editor)
                                 editor.tvMessages.SelectedNode = Node(editor, "Messages", "English (United States)", "Errors (2)", "502 - Deleted")
                                 editor.cmdGenerate.PerformClick()
-                                Assert.Equal(CDec(editor.MessageItems.GetNextEventID()), editor.txtEventID.Value)
+                                Assert.Equal(8800001D, editor.txtEventID.Value)
                                 editor.txtMessage.Text = "Value {0} and {50}"
                                 Dim shown = ""
                                 WhenWindowOpens("Title", Sub(box)
@@ -229,7 +263,8 @@ Public Class EditorTests
                                 editor.tvMessages.SelectedNode = Node(editor, "Messages", "English (United States)", "Errors (2)", "502 - Deleted")
                                 OpenTreeMenu(editor)
                                 MenuItem(editor.cmiCopyToLanguage, "German").PerformClick()
-                                Assert.True(InfoBoxShown("Item Copied to German (Germany)") OrElse Texts(Node(editor, "Messages", "German (Germany)", "Errors (2)").Nodes).Contains("502 - Deleted"))
+                                Assert.True(InfoBoxShown("Item Copied to German (Germany)"))
+                                Assert.Contains("502 - Deleted", Texts(Node(editor, "Messages", "German (Germany)", "Errors (2)").Nodes))
                                 NewItem(projectPk, "Lonely", 1033)
                                 editor.cmdReload.PerformClick()
                                 editor.tvMessages.SelectedNode = Node(editor, "Text Values", "English (United States)")
@@ -277,8 +312,12 @@ Public Class EditorTests
     <Fact>
     Public Sub SearchFindsItemsGoesToThemAndRemembersItsOptions()
         Dim projectPk = SampleProject()
+        Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\MicroFour\Messaging")
+            key.SetValue("Language", 0)
+        End Using
         OnEditor(projectPk, Sub(editor)
                                 editor.cmdSearchArea.Checked = True
+                                Assert.True(editor.txtSearchText.Width > 0)
                                 editor.txtSearchText.Text = "capt"
                                 editor.cmdFind.PerformClick()
                                 Assert.Equal(2, editor.lstSearchResults.Items.Count)
@@ -303,6 +342,9 @@ Public Class EditorTests
     Public Sub GenerateXmlWritesTheFilesReloadAndCloseAndAGoneFolderIsReported()
         Dim projectPk = SampleProject()
         Dim folder = New MessageProjectsBO().GetDataTable("SELECT prj_outputpath FROM MessageProjects WHERE prj_pk = " & projectPk).Rows(0)(0).ToString()
+        Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\MicroFour\Messaging")
+            key.SetValue("Language", 1031)
+        End Using
         OnUiThread(Sub()
                        Dim main As New MessageMain()
                        main.Show()
@@ -310,6 +352,13 @@ Public Class EditorTests
                        WhenWindowOpens("Generate Localization XML Documents", Sub(box) Click(box, "All Languages"))
                        editor.cmdPackage.PerformClick()
                        Assert.True(InfoBoxShown("XML Generation Successful"))
+                       Dim english As New DataSet()
+                       english.ReadXml(Path.Combine(folder, "Messages_1033.XML"))
+                       Assert.Equal({"Caption", "Deleted", "Saved"}, english.Tables("Messages").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("msg_key"))).OrderBy(Function(k) k).ToArray())
+                       Assert.True(File.Exists(Path.Combine(folder, "Messages_1031.XML")))
+                       Dim languages As New DataSet()
+                       languages.ReadXml(Path.Combine(folder, "Message_Languages.xml"))
+                       Assert.Equal(2, languages.Tables(0).Rows.Count)
                        Directory.Delete(folder, True)
                        WhenWindowOpens("Generate Localization XML Documents", Sub(box) Click(box, "All Languages"))
                        editor.cmdPackage.PerformClick()
@@ -321,6 +370,9 @@ Public Class EditorTests
                        Assert.Empty(main.MdiChildren)
                        Assert.Empty(Find(Of ThemedLinkMenu)(main, "tlmOpenProfiles").ItemCollection)
                    End Sub)
+        Using key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\MicroFour\Messaging")
+            Assert.Equal("1031", key.GetValue("Language").ToString())
+        End Using
     End Sub
 
 End Class

@@ -30,7 +30,7 @@ Public Module Fixtures
     End Function
 
     ''' <summary>Saves a new item and returns its key.</summary>
-    Public Function NewItem(ByVal projectPk As Integer, ByVal key As String, ByVal language As Integer, Optional ByVal eventId As Integer = 0, Optional ByVal type As MessageItemType = MessageItemType.Text, Optional ByVal text As String = Nothing, Optional ByVal category As String = "") As Integer
+    Public Function NewItem(ByVal projectPk As Integer, ByVal key As String, ByVal language As Integer, Optional ByVal eventId As Integer = 0, Optional ByVal type As MessageItemType = MessageItemType.Text, Optional ByVal text As String = Nothing, Optional ByVal category As String = "", Optional ByVal title As String = "Title") As Integer
         Using items As New MessageItemsBO
             items.NewRow()
             items.msg_prj_pk = projectPk
@@ -39,7 +39,7 @@ Public Module Fixtures
             items.msg_language = language
             items.msg_text = If(text, "Text of " & key)
             items.msg_Category = category
-            items.msg_title = "Title"
+            items.msg_title = title
             items.msg_event = eventId
             Assert.Equal(SaveUndoResult.Success, items.Save())
             Return items.msg_pk

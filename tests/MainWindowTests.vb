@@ -68,6 +68,15 @@ Public Class MainWindowTests
     Public Sub OpenProjectListsSortsEditsDeletesAndOpensProjects()
         Dim kept = NewProject(False, 1033)
         Dim doomed = NewProject(False, 1033)
+        NewItem(doomed, "Doomed", 1033)
+        Using translation As New MessageTranslationProjectsBO
+            translation.Add()
+            translation.mtp_prj_pk = doomed
+            translation.mtp_title = UniqueName("Doomed")
+            translation.mtp_fromcodepage = 1033
+            translation.mtp_tocodepage = 1031
+            Assert.Equal(SaveUndoResult.Success, translation.Save())
+        End Using
         Dim renamed = UniqueName("Renamed")
         OnUiThread(Sub()
                        Dim main = OpenMain()
@@ -75,6 +84,9 @@ Public Class MainWindowTests
                                                            Dim list = Find(Of ListView)(dialog, "lstProjects")
                                                            Assert.Equal("server_message.png", ItemOf(list, CommonRepository()).ImageKey)
                                                            Assert.Equal("message.png", ItemOf(list, kept).ImageKey)
+                                                           Dim repositoryColour = CType(list.SmallImageList.Images("server_message.png"), Bitmap).GetPixel(8, 8)
+                                                           Assert.Equal(255, repositoryColour.A)
+                                                           Assert.NotEqual(repositoryColour, CType(list.SmallImageList.Images("message.png"), Bitmap).GetPixel(8, 8))
                                                            Dim titles = list.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToList()
                                                            Assert.Equal(titles.OrderBy(Function(t) t, StringComparer.CurrentCultureIgnoreCase).ToList(), titles)
                                                            ItemOf(list, doomed).Selected = True
@@ -94,6 +106,9 @@ Public Class MainWindowTests
                        Assert.Equal(kept, main.MdiChildren.OfType(Of MessageEditor)().Single().ProjectPk)
                    End Sub)
         Assert.Null(ProjectTitle(doomed))
+        For Each table In {"MessageLanguages WHERE lng_prj_pk", "MessageItems WHERE msg_prj_pk", "MessageTranslationProjects WHERE mtp_prj_pk"}
+            Assert.Equal(0L, CLng(New MessageProjectsBO().ExecuteScalar("SELECT COUNT(*) FROM " & table & " = " & doomed)))
+        Next
         Assert.Equal(renamed, ProjectTitle(kept))
     End Sub
 
@@ -177,7 +192,10 @@ Public Class MainWindowTests
                        Dim main = OpenMain()
                        main.mi_Setup_About.PerformClick()
                        Dim about = main.MdiChildren.OfType(Of AboutMessaging)().Single()
-                       Assert.Contains(GetType(MessageMain).Assembly.GetName().Version.ToString(), Descendants(about).Select(Function(c) c.Text))
+                       Dim copyright = CType(Attribute.GetCustomAttribute(GetType(MessageMain).Assembly, GetType(Reflection.AssemblyCopyrightAttribute)), Reflection.AssemblyCopyrightAttribute)
+                       Assert.Equal(GetType(MessageMain).Assembly.GetName().Version.ToString(), about.lblVersion.Text)
+                       Assert.Equal(If(copyright Is Nothing, "", copyright.Copyright), about.lblCopyright.Text)
+                       Assert.True(about.lblVersion.Visible)
                    End Sub)
     End Sub
 

@@ -108,7 +108,9 @@ Public Class TranslationTests
                                maintenance.cmdEdit.PerformClick()
                                Dim edited = maintenance.lstProjects.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = title & "2")
                                edited.Selected = True
+                               Dim deletedPk = CInt(edited.Tag)
                                maintenance.cmdDelete.PerformClick()
+                               Assert.Equal(0L, CLng(New MessageProjectsBO().ExecuteScalar("SELECT COUNT(*) FROM MessageTranslationItems WHERE mti_mtp_pk = " & deletedPk)))
                                Assert.DoesNotContain(maintenance.lstProjects.Items.Cast(Of ListViewItem)(), Function(i) i.SubItems(1).Text.StartsWith(title))
                                maintenance.Close()
                            End Sub)
@@ -116,6 +118,48 @@ Public Class TranslationTests
                    End Sub)
         Assert.Equal({True}, refused)
         Assert.Equal({"Messages:Greeting:Title", "Texts:Caption:Caption text"}, listed.OrderBy(Function(l) l).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub PickerMarksItemsOfOtherPackagesAndSelectsItemsWithTheSameTextOrNone()
+        Dim messagePk, valuePk As Integer
+        Dim projectPk = SampleProject(messagePk, valuePk)
+        Dim same = NewItem(projectPk, "Same", 1033, text:="Hello")
+        NewItem(projectPk, "Same", 1031, text:="Hello")
+        Dim included As String() = Nothing
+        Dim sameText As String() = Nothing
+        Dim none As Integer = -1
+        OnUiThread(Sub()
+                       Dim main As New MessageMain()
+                       main.Show()
+                       WhenOpens(Of TranslationProjectMaintenance)(
+                           Sub(maintenance)
+                               NewTranslationProject(maintenance, projectPk, UniqueName("First"), messagePk, valuePk)
+                               Dim secondPk = NewTranslationProject(maintenance, projectPk, UniqueName("Second"), messagePk, same)
+                               Row(maintenance.lstProjects, secondPk).Selected = True
+                               WhenOpens(Of TranslationProjectEditor)(
+                                   Sub(editor)
+                                       WhenOpens(Of TranslationProjectItemPicker)(
+                                           Sub(picker)
+                                               WaitUntil(Function() picker.lstItems.Items.Count > 0)
+                                               included = picker.lstItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & ":" & i.SubItems(3).Text).ToArray()
+                                               picker.cmdSameText.PerformClick()
+                                               sameText = picker.lstItems.CheckedItems.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray()
+                                               picker.cmdSelectNone.PerformClick()
+                                               none = picker.lstItems.CheckedItems.Count
+                                               picker.cmdCancel.PerformClick()
+                                           End Sub)
+                                       editor.cmdTextValues.PerformClick()
+                                       editor.cmdCancel.PerformClick()
+                                   End Sub)
+                               maintenance.cmdEdit.PerformClick()
+                               maintenance.Close()
+                           End Sub)
+                       main.cmi_Translate_Projects.PerformClick()
+                   End Sub)
+        Assert.Equal({"Caption:Yes", "Same:No"}, included.OrderBy(Function(i) i).ToArray())
+        Assert.Equal({"Same"}, sameText)
+        Assert.Equal(0, none)
     End Sub
 
     ''' <summary>A one-message SMTP server on this machine; returns the message it received.</summary>
@@ -169,7 +213,9 @@ Public Class TranslationTests
                                    Sub(wizard)
                                        Click(wizard, "Next >")
                                        Assert.Equal("1", wizard.tdProject.Items("MessageItems").Value)
+                                       Assert.True(wizard.ThemedGroupBox2.Bottom <= wizard.PageSettings.ClientSize.Height)
                                        wizard.txtPackageFile.Text = package
+                                       Assert.True(wizard.chkSMTP.Enabled)
                                        wizard.chkSMTP.Checked = True
                                        wizard.txtSMTPServer.Text = "127.0.0.1"
                                        wizard.txtSMTPPort.Value = port
@@ -203,6 +249,11 @@ Public Class TranslationTests
                                translator.chkComplete.Checked = True
                                translator.cmdSave.PerformClick()
                                Assert.True(InfoBoxShown("Package Sent"))
+                               Assert.True(mail.Wait(10000))
+                               listener.Stop()
+                               translator.cmdSave.PerformClick()
+                               Assert.True(InfoBoxShown("Package Not Sent"))
+                               Assert.True(New FileInfo(package).Length > 0)
                                translator.cmdClose.PerformClick()
                            End Sub)
                        main.cmi_Translate_Translate.PerformClick()
@@ -219,10 +270,8 @@ Public Class TranslationTests
                    End Sub)
         Assert.Equal("2", exported)
         Assert.Equal("2", imported)
-        Assert.True(mail.Wait(10000))
         Assert.Contains("owner@example.com", mail.Result)
         Assert.Contains("German.TPE", mail.Result)
-        listener.Stop()
         Using items As New MessageItemsBO
             items.FillAll(projectPk, 1031)
             Assert.Equal(2, items.Count)

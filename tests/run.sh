@@ -17,6 +17,7 @@ bash stubs/db.sh start || { echo "0 passed, 1 failed"; exit 1; }
 if [ -z "${DISPLAY:-}" ]; then
     Xvfb :91 -screen 0 1280x1024x24 >/dev/null 2>&1 &
     export DISPLAY=:91
+    for _ in $(seq 50); do xdotool getdisplaygeometry >/dev/null 2>&1 && break; sleep 0.2; done
 fi
 export MONO_IOMAP=all
 dotnet build SFMessaging.sln -c Release -nologo -v q || { echo "0 passed, 1 failed"; exit 1; }
