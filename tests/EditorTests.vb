@@ -321,6 +321,10 @@ Public Class EditorTests
                                 editor.txtSearchText.Text = "capt"
                                 editor.cmdFind.PerformClick()
                                 Assert.Equal(2, editor.lstSearchResults.Items.Count)
+                                editor.txtSearchText.Text = "_"
+                                editor.cmdFind.PerformClick()
+                                Assert.Equal(0, editor.lstSearchResults.Items.Count)
+                                editor.txtSearchText.Text = "capt"
                                 editor.mi_Search_TextAreas.Checked = False
                                 editor.mi_Search_KeyNames.Checked = False
                                 editor.cmdFind.PerformClick()

@@ -100,7 +100,7 @@ Public Class MessageItemsBO
 
     ''' <summary>
     ''' This bracketed column list is spliced into every SELECT built in this class. It must name
-    ''' the same 19 columns, in the same order, as CreateTableSchema and _AllFieldsList.
+    ''' the same 17 columns, in the same order, as CreateTableSchema and _AllFieldsList.
     ''' </summary>
     Protected Overrides ReadOnly Property AllFieldNames() As String
         Get
@@ -140,7 +140,7 @@ Public Class MessageItemsBO
 #Region " Table Schema "
 
     ''' <summary>
-    ''' Dim columns(18) declares indexes 0 to 18, which is 19 columns. The types must agree with the
+    ''' Dim columns(16) declares indexes 0 to 16, which is 17 columns. The types must agree with the
     ''' property getters, which cast each value; for example, msg_type is held as Int32 and cast to
     ''' MessageItemType on read.
     ''' </summary>
@@ -495,7 +495,7 @@ Public Class MessageItemsBO
 #Region " Field Names "
 
     ''' <summary>
-    ''' Member values run from 0 to 18 in column order. CUSTOM_FIELD is 19 and has no column.
+    ''' Member values run from 0 to 16 in column order. CUSTOM_FIELD is 17 and has no column.
     ''' Reordering members changes the integers behind FieldToCheck and the enum-based broken-rule
     ''' overloads.
     ''' </summary>
@@ -1123,9 +1123,9 @@ Public Class MessageItemsBO
 
     ''' <summary>
     ''' Builds the shared field tables once per process, before the type is first used. Each table
-    ''' must list the same 19 fields as AllFieldNames, CreateTableSchema and the field enum; a field
-    ''' added in one place only is missing from lookups in the others. Only _FieldEnums holds a
-    ''' 20th entry, CUSTOM_FIELD. The numbers passed to the constructors are initial capacities, not
+    ''' must list the same 17 fields as AllFieldNames, CreateTableSchema and the field enum; a field
+    ''' added in one place only is missing from lookups in the others. Only _FieldEnums holds an
+    ''' 18th entry, CUSTOM_FIELD. The numbers passed to the constructors are initial capacities, not
     ''' counts.
     ''' </summary>
     Shared Sub New()
@@ -1444,11 +1444,19 @@ Public Class MessageItemsBO
             Dim item As New MessageTitleAndText
             item.ItemType = CType(CInt(row("msg_type")), MessageItemType)
             item.MessageKey = CStr(row("msg_key"))
-            item.Text = CStr(If(item.ItemType = MessageItemType.Message, row("msg_title"), row("msg_text")))
+            If item.ItemType = MessageItemType.Message Then
+                item.Text = CStr(row("msg_title"))
+            Else
+                item.Text = CStr(row("msg_text"))
+            End If
             result(CInt(row("msg_pk"))) = item
         Next
         Return result
     End Function
+
+#End Region
+
+#Region " Custom Data Methods "
 
     ''' <summary>
     ''' Deletes, at once, the project's item with this key in this language (the name is spelt as

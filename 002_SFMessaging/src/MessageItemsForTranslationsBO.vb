@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.IO.Compression
-
 ''' <summary>
 ''' The message items of a translation package (.TPE, as TranslationExportPackage writes it): the
 ''' MessageItems.xml rows with their msg_new_title, msg_new_text and msg_new_complete, and the
@@ -14,10 +11,6 @@ Public Class MessageItemsForTranslationsBO
     Private _PackageFile As String = ""
     Private _TranslationProject As DataTable
 
-    Public Sub New()
-        MyBase.New()
-    End Sub
-
     Public Sub New(ByVal Container As System.ComponentModel.IContainer)
         MyBase.New(Container)
     End Sub
@@ -30,16 +23,15 @@ Public Class MessageItemsForTranslationsBO
             Return _PackageFile
         End Get
         Set(ByVal Value As String)
+            Dim folder As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName())
             Dim items As New DataTable
+            Dim package As New MicroFour.StrataFrame.IO.Compression.PackageFile(Value)
+            package.ExtractFiles(folder)
+            package.Close()
+            items.ReadXml(System.IO.Path.Combine(folder, ItemsEntry))
             _TranslationProject = New DataTable
-            Using archive As ZipArchive = ZipFile.OpenRead(Value)
-                Using stream As Stream = archive.GetEntry(ItemsEntry).Open()
-                    items.ReadXml(stream)
-                End Using
-                Using stream As Stream = archive.GetEntry(ProjectEntry).Open()
-                    _TranslationProject.ReadXml(stream)
-                End Using
-            End Using
+            _TranslationProject.ReadXml(System.IO.Path.Combine(folder, ProjectEntry))
+            System.IO.Directory.Delete(folder, True)
             _PackageFile = Value
             Me.CurrentDataTable = items
         End Set
@@ -94,16 +86,16 @@ Public Class MessageItemsForTranslationsBO
     ''' Writes the items, as they are now, and the translation project back into the package.
     ''' </summary>
     Public Sub SavePackage()
-        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(folder)
+        Dim folder As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName())
+        System.IO.Directory.CreateDirectory(folder)
         CurrentDataTable.AcceptChanges()
-        CurrentDataTable.WriteXml(Path.Combine(folder, ItemsEntry), XmlWriteMode.WriteSchema, True)
-        _TranslationProject.WriteXml(Path.Combine(folder, ProjectEntry), XmlWriteMode.WriteSchema, True)
+        CurrentDataTable.WriteXml(System.IO.Path.Combine(folder, ItemsEntry), XmlWriteMode.WriteSchema, True)
+        _TranslationProject.WriteXml(System.IO.Path.Combine(folder, ProjectEntry), XmlWriteMode.WriteSchema, True)
         Dim package As New MicroFour.StrataFrame.IO.Compression.PackageFile(_PackageFile, True, True, "Translations")
-        package.AddFile(Path.Combine(folder, ProjectEntry))
-        package.AddFile(Path.Combine(folder, ItemsEntry))
+        package.AddFile(System.IO.Path.Combine(folder, ProjectEntry))
+        package.AddFile(System.IO.Path.Combine(folder, ItemsEntry))
         package.Close()
-        Directory.Delete(folder, True)
+        System.IO.Directory.Delete(folder, True)
     End Sub
 
     ''' <summary>

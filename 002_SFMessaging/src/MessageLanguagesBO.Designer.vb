@@ -483,6 +483,12 @@ Partial Public Class MessageLanguagesBO
         End Set
     End Property
 
+    ''' <summary>
+    ''' Event Id
+    ''' </summary>
+    ''' <value></value>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
     <Browsable(False)> _
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
     <BusinessFieldDisplayInEditor()> _
@@ -496,6 +502,12 @@ Partial Public Class MessageLanguagesBO
         End Set
     End Property
 
+    ''' <summary>
+    ''' Spell Checking Language
+    ''' </summary>
+    ''' <value></value>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
     <Browsable(False)> _
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
     <BusinessFieldDisplayInEditor()> _

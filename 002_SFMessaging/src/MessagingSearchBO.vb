@@ -1,6 +1,3 @@
-Imports System.Data.SqlClient
-Imports MicroFour.StrataFrame.Business
-
 ''' <summary>
 ''' The kind of item a search result is (the msg_type it was found with).
 ''' </summary>
@@ -13,7 +10,7 @@ End Enum
 ''' Search results over a project's message items: one row per item found, in the search_* columns.
 ''' </summary>
 Public Class MessagingSearchBO
-    Inherits BusinessLayer
+    Inherits MicroFour.StrataFrame.Business.BusinessLayer
 
     Private Shared _PrimaryKeyFields() As String = {"search_PrimaryKey"}
 
@@ -74,18 +71,6 @@ Public Class MessagingSearchBO
         End Get
     End Property
 
-    Public ReadOnly Property search_Key() As String
-        Get
-            Return CType(CurrentRow("search_Key"), String)
-        End Get
-    End Property
-
-    Public ReadOnly Property search_Title() As String
-        Get
-            Return CType(CurrentRow("search_Title"), String)
-        End Get
-    End Property
-
     Public ReadOnly Property search_Text() As String
         Get
             Return CType(CurrentRow("search_Text"), String)
@@ -104,12 +89,12 @@ Public Class MessagingSearchBO
     ''' </summary>
     Public Sub FillWithSearchCriteria(ByVal ProjectPK As Integer, ByVal SearchText As String, ByVal KeyNames As Boolean, ByVal MessageTitles As Boolean, _
                                       ByVal TextAreas As Boolean, ByVal Messages As Boolean, ByVal TextValues As Boolean, ByVal Language As Integer)
-        Dim cmd As New SqlCommand
+        Dim cmd As New System.Data.SqlClient.SqlCommand
         Dim fields As New List(Of String)
         Dim types As New List(Of String)
-        If KeyNames Then fields.Add("msg_key LIKE @pattern")
-        If MessageTitles Then fields.Add("msg_title LIKE @pattern")
-        If TextAreas Then fields.Add("msg_text LIKE @pattern")
+        If KeyNames Then fields.Add("msg_key LIKE @pattern ESCAPE '!'")
+        If MessageTitles Then fields.Add("msg_title LIKE @pattern ESCAPE '!'")
+        If TextAreas Then fields.Add("msg_text LIKE @pattern ESCAPE '!'")
         If Messages Then types.Add(CInt(MessagingSearchType.Message).ToString)
         If TextValues Then types.Add(CInt(MessagingSearchType.TextItem).ToString)
         If fields.Count = 0 Then fields.Add("1 = 0")
@@ -119,7 +104,7 @@ Public Class MessagingSearchBO
         If Language <> 0 Then cmd.CommandText &= " AND msg_language = @msg_language"
         cmd.CommandText &= " ORDER BY msg_key, msg_language"
         cmd.Parameters.Add("@msg_prj_pk", SqlDbType.Int).Value = ProjectPK
-        cmd.Parameters.Add("@pattern", SqlDbType.NVarChar).Value = "%" & SearchText.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_") & "%"
+        cmd.Parameters.Add("@pattern", SqlDbType.NVarChar).Value = "%" & SearchText.Replace("!", "!!").Replace("%", "!%").Replace("_", "!_").Replace("[", "![") & "%"
         cmd.Parameters.Add("@msg_language", SqlDbType.Int).Value = Language
         FillDataTable(cmd)
     End Sub

@@ -1,6 +1,3 @@
-Imports MicroFour.StrataFrame.Messaging
-Imports MicroFour.StrataFrame.Security.Encryption
-
 ''' <summary>
 ''' The translator's side of a translation package: opens a .TPE file, lists its items with the
 ''' source key, type, title and text, lets the new title, new text and completed flag be filled,
@@ -21,9 +18,15 @@ Public Class ClientTranslationEditor
         lstItems.Items.Clear()
         For Each item As MessageItemsForTranslationsBO In MessageItemsForTranslations.GetEnumerable()
             Dim row As New ListViewItem(item.msg_key)
-            row.SubItems.Add(If(item.msg_type = MessageItemType.Message, "Message", "Text Value"))
-            row.SubItems.Add(item.msg_title)
-            row.SubItems.Add(If(item.msg_type = MessageItemType.Message, RtfToText(item.msg_text), item.msg_text))
+            If item.msg_type = MicroFour.StrataFrame.Messaging.MessageItemType.Message Then
+                row.SubItems.Add("Message")
+                row.SubItems.Add(item.msg_title)
+                row.SubItems.Add(RtfToText(item.msg_text))
+            Else
+                row.SubItems.Add("Text Value")
+                row.SubItems.Add(item.msg_title)
+                row.SubItems.Add(item.msg_text)
+            End If
             row.Tag = item.msg_pk
             lstItems.Items.Add(row)
         Next
@@ -35,7 +38,7 @@ Public Class ClientTranslationEditor
     Private Sub lstItems_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstItems.SelectedIndexChanged
         If lstItems.SelectedItems.Count = 0 Then Exit Sub
         MessageItemsForTranslations.NavigateToPrimaryKey(lstItems.SelectedItems(0).Tag)
-        txtNewTitle.Enabled = MessageItemsForTranslations.msg_type = MessageItemType.Message
+        txtNewTitle.Enabled = MessageItemsForTranslations.msg_type = MicroFour.StrataFrame.Messaging.MessageItemType.Message
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
@@ -44,12 +47,12 @@ Public Class ClientTranslationEditor
         If project.Table.Columns.Contains("mtp_SMTP") AndAlso CBool(project("mtp_SMTP")) Then
             Try
                 SendPackage(project)
-                InfoBox.AlertBox("Package Sent", "The package was saved and sent to " & CStr(project("mtp_SMTPToAddress")) & ".", Me)
+                MicroFour.StrataFrame.Messaging.InfoBox.AlertBox("Package Sent", "The package was saved and sent to " & CStr(project("mtp_SMTPToAddress")) & ".", Me)
             Catch ex As Exception
-                InfoBox.ErrorBox("Package Not Sent", "The package was saved, but it could not be sent: " & ex.Message, Me)
+                MicroFour.StrataFrame.Messaging.InfoBox.ErrorBox("Package Not Sent", "The package was saved, but it could not be sent: " & ex.Message, Me)
             End Try
         Else
-            InfoBox.AlertBox("Package Saved", "The translations were saved to the package.", Me)
+            MicroFour.StrataFrame.Messaging.InfoBox.AlertBox("Package Saved", "The translations were saved to the package.", Me)
         End If
     End Sub
 
@@ -65,7 +68,7 @@ Public Class ClientTranslationEditor
             Using client As New System.Net.Mail.SmtpClient(CStr(project("mtp_SMTPServer")), CInt(project("mtp_SMTPPort")))
                 client.EnableSsl = CBool(project("mtp_SMTPSSL"))
                 If CStr(project("mtp_SMTPUser")).Length > 0 Then
-                    client.Credentials = New System.Net.NetworkCredential(CStr(project("mtp_SMTPUser")), New TripleDESWrapper().Decrypt(CStr(project("mtp_SMTPPassword"))))
+                    client.Credentials = New System.Net.NetworkCredential(CStr(project("mtp_SMTPUser")), New MicroFour.StrataFrame.Security.Encryption.TripleDESWrapper().Decrypt(CStr(project("mtp_SMTPPassword"))))
                 End If
                 client.Send(mail)
             End Using

@@ -152,10 +152,26 @@ Namespace MicroFour.StrataFrame.IO.Compression
 
         Private ReadOnly _Archive As System.IO.Compression.ZipArchive
 
+        ''' <summary>Writes a new package.</summary>
         Public Sub New(ByVal path As String, ByVal compress As Boolean, ByVal overwrite As Boolean, ByVal name As String)
             Dim stream As New System.IO.FileStream(path, If(overwrite, System.IO.FileMode.Create, System.IO.FileMode.CreateNew))
             _Archive = New System.IO.Compression.ZipArchive(stream, System.IO.Compression.ZipArchiveMode.Create)
             _Level = If(compress, System.IO.Compression.CompressionLevel.Optimal, System.IO.Compression.CompressionLevel.NoCompression)
+        End Sub
+
+        ''' <summary>Reads an existing package.</summary>
+        Public Sub New(ByVal path As String)
+            _Archive = New System.IO.Compression.ZipArchive(System.IO.File.OpenRead(path), System.IO.Compression.ZipArchiveMode.Read)
+        End Sub
+
+        ''' <summary>Writes each file of the package into the folder, under its own name.</summary>
+        Public Sub ExtractFiles(ByVal folder As String)
+            System.IO.Directory.CreateDirectory(folder)
+            For Each entry In _Archive.Entries
+                Using source = entry.Open(), target = System.IO.File.Create(System.IO.Path.Combine(folder, entry.Name))
+                    source.CopyTo(target)
+                End Using
+            Next
         End Sub
 
         Private ReadOnly _Level As System.IO.Compression.CompressionLevel
