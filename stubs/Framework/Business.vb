@@ -138,7 +138,7 @@ Namespace MicroFour.StrataFrame.Business
                 Dim changed = If(control.GetType().GetEvent(control.BindingProperty & "Changed"), control.GetType().GetEvent("TextChanged"))
                 Dim handler As New EventHandler(AddressOf OnBoundControlChanged)
                 changed.AddEventHandler(control, handler)
-                ' Mono raises only SelectedIndexChanged when an item of a combo box is picked.
+                ' A pick in a combo box's list is written back on SelectedIndexChanged as well.
                 Dim combo = TryCast(control, System.Windows.Forms.ComboBox)
                 If combo IsNot Nothing Then AddHandler combo.SelectedIndexChanged, handler
                 _Unhook(control) = Sub()
