@@ -249,7 +249,8 @@ Public Class EditorTests
     End Sub
 
     Private Shared Sub OpenTreeMenu(ByVal editor As MessageEditor)
-        GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(editor.cmTree, {New System.ComponentModel.CancelEventArgs()})
+        editor.cmTree.Show(editor.tvMessages, Point.Empty)
+        editor.cmTree.Close()
     End Sub
 
     Private Shared Function MenuItem(ByVal menu As ToolStripMenuItem, ByVal text As String) As ToolStripMenuItem
