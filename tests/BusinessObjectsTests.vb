@@ -64,6 +64,10 @@ Public Class BusinessObjectsTests
             Assert.True(CBool(rows(1033)("lng_baselanguage")))
             Assert.False(CBool(rows(2057)("lng_baselanguage")))
             Assert.True(CBool(rows(1031)("lng_baselanguage")))
+            languages.SeekToPrimaryKey(rows(1033)("lng_pk"))
+            languages.lng_yes = "Yes"
+            Assert.Equal(SaveUndoResult.Success, languages.Save())
+            Assert.Equal(1033, languages.lng_codepage)
             languages.SeekToPrimaryKey(rows(2057)("lng_pk"))
             languages.lng_baselanguage = True
             Assert.Equal(SaveUndoResult.FailedValidation, languages.Save())

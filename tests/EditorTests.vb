@@ -368,6 +368,7 @@ Public Class EditorTests
                        WhenWindowOpens("Generate Localization XML Documents", Sub(box) Click(box, "All Languages"))
                        editor.cmdPackage.PerformClick()
                        Assert.True(InfoBoxShown("Invalid Output Path"))
+                       Assert.False(MessageEditorBasics.GenerateXMLDocuments(projectPk, "English", 1033, True))
                        NewItem(projectPk, "Reloaded", 1033)
                        editor.cmdReload.PerformClick()
                        Assert.Contains("Reloaded", Texts(Node(editor, "Text Values", "English (United States)", "Title (2)").Nodes))

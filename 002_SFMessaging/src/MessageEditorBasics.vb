@@ -265,8 +265,8 @@ Public NotInheritable Class MessageEditorBasics
                 If Silent = False Then
                     InfoBox.ErrorBox("Invalid Output Path", "The path [" & OutputPath & "] no longer exists.  XML " & _
                     "documentation generation halted.")
-                    Result = False
                 End If
+                Result = False
 
             Else
 

@@ -1304,7 +1304,7 @@ Public Class MessageItemsBO
     Public Sub FillAll(ByVal MessageProjectPK As Integer, ByVal ItemType As MessageItemType, ByVal TitleFilter As String)
         If TitleFilter.Trim.Length > 0 Then
             Dim cmd As New SqlCommand
-            cmd.Parameters.Add("@msg_title", SqlDbType.VarChar)
+            cmd.Parameters.Add("@msg_title", SqlDbType.NVarChar)
             cmd.CommandText = "SELECT " & AllFieldNames & " FROM " & TableNameAndSchema & " WHERE msg_prj_pk=" & MessageProjectPK.ToString & " AND msg_title = @msg_title AND msg_type=" & CInt(ItemType).ToString
             cmd.Parameters("@msg_title").Value = TitleFilter
             Me.FillDataTable(cmd)
@@ -1319,7 +1319,7 @@ Public Class MessageItemsBO
     Public Sub FillAll(ByVal MessageProjectPK As Integer, ByVal ItemType As MessageItemType, ByVal TitleFilter As String, ByVal LanguageCodePage As Integer)
         If TitleFilter.Trim.Length > 0 Then
             Dim cmd As New SqlCommand
-            cmd.Parameters.Add("@msg_title", SqlDbType.VarChar)
+            cmd.Parameters.Add("@msg_title", SqlDbType.NVarChar)
             cmd.CommandText = "SELECT " & AllFieldNames & " FROM " & TableNameAndSchema & " WHERE msg_prj_pk=" & MessageProjectPK.ToString & " AND msg_title = @msg_title AND msg_type=" & CInt(ItemType).ToString & " AND msg_language=" & LanguageCodePage.ToString
             cmd.Parameters("@msg_title").Value = TitleFilter
             Me.FillDataTable(cmd)
@@ -1466,7 +1466,7 @@ Public Class MessageItemsBO
         Dim cmd As New SqlCommand("DELETE FROM " & TableNameAndSchema & " WHERE msg_prj_pk = @msg_prj_pk AND msg_language = @msg_language AND msg_key = @msg_key")
         cmd.Parameters.Add("@msg_prj_pk", SqlDbType.Int).Value = MessageProjectPK
         cmd.Parameters.Add("@msg_language", SqlDbType.Int).Value = LanguageCodePage
-        cmd.Parameters.Add("@msg_key", SqlDbType.VarChar).Value = KeyName
+        cmd.Parameters.Add("@msg_key", SqlDbType.NVarChar).Value = KeyName
         Me.ExecuteNonQuery(cmd)
     End Sub
 
@@ -1530,7 +1530,7 @@ Public Class MessageItemsBO
             .Parameters.Add(New SqlParameter("@msg_pk", SqlDbType.Int))
             .Parameters.Add(New SqlParameter("@commonpk", SqlDbType.Int))
             .Parameters.Add(New SqlParameter("@msg_prj_pk", SqlDbType.Int))
-            .Parameters.Add(New SqlParameter("@msg_key", SqlDbType.VarChar))
+            .Parameters.Add(New SqlParameter("@msg_key", SqlDbType.NVarChar))
             .Parameters.Add(New SqlParameter("@msg_language", SqlDbType.Int))
 
             ' The scope follows this row's own msg_prj_pk even when KeyName and Language come from
@@ -1592,7 +1592,7 @@ Public Class MessageItemsBO
     ''' The next event ID is one more than the highest msg_event in the common repository project
     ''' and this record's project, across all types and languages. Example: if the highest value
     ''' among those rows is 41, the result is 42. With no matching rows, MAX yields NULL, the
-    ''' conversion throws, and the Catch returns 1. Any other failure of the query also ends in 1.
+    ''' conversion throws, and the Catch returns 1. Any other failure of the query is raised.
     ''' The ID is not reserved, so two records numbered before either is saved can get the same
     ''' value, which the duplicate event-ID rule then reports.
     ''' </summary>
@@ -1609,7 +1609,7 @@ Public Class MessageItemsBO
         Try
             iNewID = CType(ExecuteScalar(sSQL), Integer)
             iNewID += 1
-        Catch ex As Exception
+        Catch ex As InvalidCastException
             iNewID = 1 ' No rows returned
         End Try
         Return iNewID

@@ -94,6 +94,7 @@ Partial Public Class MessageLanguagesBO
                 End If
             Loop While MoveNext
         End If
+        MoveAbsolute(rowIndex)
     End Sub
 
     Private Sub MessageLanguagesBO_CheckRulesOnCurrentRow(ByVal e As MicroFour.StrataFrame.Business.CheckRulesEventArgs) Handles Me.CheckRulesOnCurrentRow

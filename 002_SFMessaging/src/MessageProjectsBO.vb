@@ -616,7 +616,7 @@ Public Property prj_outputpath() As System.String
     ''' </summary>
     Private Function GetTitleCount() As Integer
         Dim cmd As New SqlClient.SqlCommand
-        cmd.Parameters.Add("@prj_title", System.Data.SqlDbType.VarChar)
+        cmd.Parameters.Add("@prj_title", System.Data.SqlDbType.NVarChar)
         cmd.Parameters.Add("@prj_pk", System.Data.SqlDbType.Int)
         ' The pk filter is what lets an edited record keep its title. Removing it would make every
         ' existing project fail validation on save. Title equality follows the database's

@@ -852,9 +852,7 @@ Namespace MicroFour.StrataFrame.Business
         ''' </summary>
         Public Function Save() As SaveUndoResult
             If Not CheckRules() Then Return SaveUndoResult.FailedValidation
-            Dim current = _Row
             RaiseEvent BeforeSave(New BeforeSaveUndoEventArgs())
-            If current IsNot Nothing AndAlso current.RowState <> DataRowState.Detached Then MoveToRow(current)
             Using conn = DataLayer.OpenConnection(Database)
                 For Each row In ChangedRows(DataRowState.Deleted)
                     Run(conn, KeyCommand("DELETE FROM " & TableNameAndSchema, PrimaryKeyFields, PrimaryKeyValues(row, DataRowVersion.Original)))
