@@ -214,7 +214,9 @@ Public Class TranslationTests
                                        Click(wizard, "Next >")
                                        Assert.Equal("1", wizard.tdProject.Items("MessageItems").Value)
                                        Assert.True(wizard.ThemedGroupBox2.Bottom <= wizard.PageSettings.ClientSize.Height)
-                                       wizard.txtPackageFile.Text = package
+                                       Dim taken = Path.Combine(NewFolder(), "Taken.TPE")
+                                       Directory.CreateDirectory(taken)
+                                       wizard.txtPackageFile.Text = taken
                                        Assert.True(wizard.chkSMTP.Enabled)
                                        wizard.chkSMTP.Checked = True
                                        wizard.txtSMTPServer.Text = "127.0.0.1"
@@ -224,8 +226,16 @@ Public Class TranslationTests
                                        wizard.txtToEmail.Text = "owner@example.com"
                                        wizard.chkSMTPSSL.Checked = False
                                        Click(wizard, "Finish")
+                                       WaitUntil(Function() InfoBoxShown("Export Failed"), 30)
+                                       Assert.False(wizard.PageComplete.Visible)
+                                       wizard.txtPackageFile.Text = package
+                                       Click(wizard, "Finish")
                                        WaitUntil(Function() wizard.PageComplete.Visible, 30)
                                        exported = wizard.tdComplete.Items("KeysExported").Value
+                                       Dim size = wizard.tdComplete.Items("FileSize").Value
+                                       Click(wizard, "Finish")
+                                       WaitUntil(Function() wizard.PageComplete.Visible, 30)
+                                       Assert.Equal(size, wizard.tdComplete.Items("FileSize").Value)
                                        wizard.Close()
                                    End Sub)
                                maintenance.cmdExport.PerformClick()
@@ -324,6 +334,12 @@ Public Class TranslationTests
                                wizard.txtPackageFile.Text = package & ".missing"
                                Click(wizard, "Finish")
                                Assert.True(InfoBoxShown("Invalid File Specified"))
+                               wizard.txtPackageFile.Text = package & ".bad"
+                               File.WriteAllText(wizard.txtPackageFile.Text, "not a package")
+                               WhenWindowOpens("Unhandled Exception", Sub(box) Click(box, "OK"))
+                               Click(wizard, "Finish")
+                               WaitUntil(Function() Not wizard.bwWork.IsBusy, 30)
+                               Assert.False(wizard.PageComplete.Visible)
                                wizard.txtPackageFile.Text = package
                                Click(wizard, "Finish")
                                WaitUntil(Function() wizard.lstRules.Items.Count > 0, 30)

@@ -26,8 +26,11 @@ Public Class MessageItemsForTranslationsBO
             Dim folder As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName())
             Dim items As New DataTable
             Dim package As New MicroFour.StrataFrame.IO.Compression.PackageFile(Value)
-            package.ExtractFiles(folder)
-            package.Close()
+            Try
+                package.ExtractFiles(folder)
+            Finally
+                package.Close()
+            End Try
             items.ReadXml(System.IO.Path.Combine(folder, ItemsEntry))
             _TranslationProject = New DataTable
             _TranslationProject.ReadXml(System.IO.Path.Combine(folder, ProjectEntry))

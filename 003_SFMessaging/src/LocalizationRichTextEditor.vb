@@ -173,8 +173,8 @@ Public Class LocalizationRichTextEditor
             Return _BusinessObject
         End Get
         Set(ByVal Value As BusinessLayerBase)
-            ' Clearing the object removes this control from its bound-control list.
-            If Value Is Nothing AndAlso _BusinessObject IsNot Nothing Then
+            ' Clearing or replacing the object removes this control from the old one's bound-control list.
+            If _BusinessObject IsNot Nothing Then
                 'Any control that implements this interface should call this method
                 _BusinessObject.RemoveFromListOfBoundControls(Me)
             End If

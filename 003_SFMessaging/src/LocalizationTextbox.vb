@@ -156,7 +156,7 @@ Public Class LocalizationTextbox
             Return Me._BusinessObject
         End Get
         Set(ByVal value As BusinessLayerBase)
-            If value Is Nothing AndAlso Not Me._BusinessObject Is Nothing Then
+            If Not Me._BusinessObject Is Nothing Then
                 Me._BusinessObject.RemoveFromListOfBoundControls(CType(Me, IBusinessBindable))
             End If
 
@@ -222,10 +222,10 @@ Public Class LocalizationTextbox
             Return MyBase.Enabled
         End Get
         Set(ByVal value As Boolean)
-            ' The back colour is captured before disabling and restored on enable. If the control
-            ' was never disabled, the restored value is the empty Color.
+            ' The back colour is captured when an enabled control is disabled and restored on
+            ' enable. If the control was never disabled, the restored value is the empty Color.
             If Not value Then
-                _OrgBackColor = MyBase.BackColor
+                If MyBase.Enabled Then _OrgBackColor = MyBase.BackColor
                 MyBase.BackColor = SystemColors.ControlLightLight
 
             Else

@@ -59,9 +59,13 @@ Partial Public Class MessageEditor
 
     ''' <summary>
     ''' Raised back on the UI thread, so controls can be touched here. The project title must be
-    ''' loaded before it is shown.
+    ''' loaded before it is shown. A failed retrieval is shown, and the loading page stays up.
     ''' </summary>
     Private Sub bwLoad_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwLoad.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MicroFour.StrataFrame.Application.StrataFrameApplication.ShowRedExceptionDialog(e.Error)
+            Return
+        End If
         Me.Text = MessageProjects.prj_title
         grdHeader.Title = Me.Text
 
@@ -390,8 +394,11 @@ Partial Public Class MessageEditor
         ' The row is saved with rules ignored because a fresh row with placeholder values would
         ' not pass them.
         _IgnoreBrokenRules = True
-        MessageItems.Save()
-        _IgnoreBrokenRules = False
+        Try
+            MessageItems.Save()
+        Finally
+            _IgnoreBrokenRules = False
+        End Try
 
         Dim newNode As NodeDetail
 
@@ -572,8 +579,11 @@ Partial Public Class MessageEditor
         MessageItems.msg_width = templateItem.msg_width
 
         _IgnoreBrokenRules = True
-        MessageItems.Save()
-        _IgnoreBrokenRules = False
+        Try
+            MessageItems.Save()
+        Finally
+            _IgnoreBrokenRules = False
+        End Try
 
         Dim newNode As NodeDetail
 
@@ -616,8 +626,11 @@ Partial Public Class MessageEditor
         MessageItems.msg_width = templateItem.msg_width
 
         _IgnoreBrokenRules = True
-        MessageItems.Save()
-        _IgnoreBrokenRules = False
+        Try
+            MessageItems.Save()
+        Finally
+            _IgnoreBrokenRules = False
+        End Try
         ' The tag is read before the tree is rebuilt, because rebuilding replaces the nodes. The
         ' original item is then reselected by its key and type.
         Dim selectNode As NodeDetail = CType(Me.tvMessages.SelectedNode.Tag, NodeDetail)

@@ -48,8 +48,11 @@ Partial Class MessageEditor
             MyWaitWindow.Message = "Saving changes, please wait..."
             ' Broken rules are ignored only for this bulk save and turned back on right after.
             _IgnoreBrokenRules = True
-            MessageItems.Save()
-            _IgnoreBrokenRules = False
+            Try
+                MessageItems.Save()
+            Finally
+                _IgnoreBrokenRules = False
+            End Try
 
             ' The selection is read before LoadTreeView clears all nodes, then found again in the
             ' new tree. A node must be selected here, or the cast of its Tag fails.

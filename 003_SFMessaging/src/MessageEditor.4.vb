@@ -74,6 +74,11 @@ Partial Public Class MessageEditor
         SearchArea
     End Enum
 
+    ''' <summary>
+    ''' The MdiClient whose Resize is handled, so the handler can be removed once Parent is Nothing.
+    ''' </summary>
+    Private _ResizeParent As MdiClient
+
 #End Region
 
     Private Sub RemoveAllLanguageSearchHandlers()
@@ -111,8 +116,11 @@ Partial Public Class MessageEditor
                 Next
                 ' The flag is raised only around this bulk save and cleared right after it.
                 _IgnoreBrokenRules = True
-                MessageItems.Save()
-                _IgnoreBrokenRules = False
+                Try
+                    MessageItems.Save()
+                Finally
+                    _IgnoreBrokenRules = False
+                End Try
                 'ReSharper disable AssignNullToNotNullAttribute
                 RetrieveData()
                 'ReSharper restore AssignNullToNotNullAttribute
@@ -140,8 +148,11 @@ Partial Public Class MessageEditor
                             End If
                         Next
                         _IgnoreBrokenRules = True
-                        MessageItems.Save()
-                        _IgnoreBrokenRules = False
+                        Try
+                            MessageItems.Save()
+                        Finally
+                            _IgnoreBrokenRules = False
+                        End Try
                         If areOtherLangsRenamed Then
                             ' The tree is rebuilt below, so the selection is restored by type and
                             ' primary key rather than by node reference.
@@ -410,9 +421,10 @@ Partial Public Class MessageEditor
         If Parent IsNot Nothing Then
             ' Assumes the parent is an MdiClient; any other parent type throws here.
             AddHandler CType(Parent, MdiClient).Resize, AddressOf HandleParentSizeChanged
+            _ResizeParent = CType(Parent, MdiClient)
         Else
             Try
-                RemoveHandler CType(Parent, MdiClient).Resize, AddressOf HandleParentSizeChanged
+                RemoveHandler _ResizeParent.Resize, AddressOf HandleParentSizeChanged
             Catch ex As Exception
 
             End Try

@@ -117,7 +117,7 @@ Public Class MessageEditorDialog
         If Me.cboTitleFilter.ComboBox.Items.Count > 0 Then
             ' Keeps the previous title selected when it still exists in the new list. Otherwise it
             ' falls back to "<All>".
-            If Me.cboTitleFilter.Items.Contains(lastItem) Then
+            If Me.cboTitleFilter.ComboBox.FindStringExact(lastItem) >= 0 Then
                 Me.cboTitleFilter.Text = lastItem
             Else
                 Me.cboTitleFilter.ComboBox.SelectedIndex = 0

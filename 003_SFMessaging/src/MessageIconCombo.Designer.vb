@@ -21,7 +21,7 @@ Partial Class MessageIconCombo
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        MyBase.ItemHeight = 36
+        MyBase.ItemHeight = 16
         MyBase.DropDownWidth = 250
     End Sub
 

@@ -58,6 +58,8 @@ Public Class MessageIconCombo
             Else
                 e.Graphics.DrawString(mi.ToString(), Me.Font, SystemBrushes.ControlText, rect, sf)
             End If
+            sf.Dispose()
+            miBitmap.Dispose()
         End If
     End Sub
 

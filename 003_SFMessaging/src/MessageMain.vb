@@ -79,6 +79,7 @@ Public Class MessageMain
 
                         .Activate()
 
+                        clsProjects.Dispose()
                         Exit Sub
 
                     End If
@@ -104,6 +105,7 @@ Public Class MessageMain
             Call AddFormToLinkMenu(ProjectPk)
 
         End If
+        clsProjects.Dispose()
 
         mi.Show()
         ' This runs after Show, once the editor is displayed inside the MDI client.
@@ -129,10 +131,12 @@ Public Class MessageMain
         ' The window is maximized only when no SF_FormState value exists under this key, so
         ' formSizeFound is true when that value is absent. The path matches the form's
         ' RegistryRepositoryKey.
-        If My.Computer.Registry.LocalMachine.OpenSubKey(_RegistryKeyLocation, False) IsNot Nothing Then
+        Dim formKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey(_RegistryKeyLocation, False)
+        If formKey IsNot Nothing Then
 
             ' run through the values stored and try to find the form state.
-            Dim valueNames() As String = My.Computer.Registry.LocalMachine.OpenSubKey(_RegistryKeyLocation, False).GetValueNames()
+            Dim valueNames() As String = formKey.GetValueNames()
+            formKey.Close()
 
             For Each vname As String In valueNames
 

@@ -24,6 +24,11 @@ Public Partial Class ProjectSelectionDialog
 #End Region
 
 #Region "Control Event Handlers"
+    Private Sub ProjectSelectionDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The list is filled by now, so the caller's project can be selected.
+        cboProject.SelectedValue = _CurrentProjectPk
+    End Sub
+
     Private Sub cboProject_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboProject.SelectedIndexChanged
         SetObjectStates()
     End Sub

@@ -129,11 +129,16 @@ Public Class TranslationExportPackage
     Private Sub bwWork_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWork.RunWorkerCompleted
         '--------------------------------------------------------------------
         'DESCRIPTION:
-        '   When the process completes, move to the complete screen
+        '   When the process completes, move to the complete screen; a failed
+        '   export shows its error and stays on the exporting screen
         '--------------------------------------------------------------------
         WizardControl1.CancelButtonSettings.ButtonText = "&Close"
         WizardControl1.SetNavigationButtonStatus(WizardNavigationButtons.FinishButton, WizardNavigationButtonStatus.Enabled)
-        WizardControl1.SetActivePage(PageComplete)
+        If e.Error Is Nothing Then
+            WizardControl1.SetActivePage(PageComplete)
+        Else
+            InfoBox.ErrorBox("Export Failed", e.Error.Message, Me, MessagingCardinalPosition.Topmost)
+        End If
     End Sub
 
     Private Sub PageExporting_PageActivated(ByVal e As PageEventArgs) Handles PageExporting.PageActivated
@@ -223,76 +228,90 @@ Public Class TranslationExportPackage
         'DESCRIPTION:
         '   Export the process
         '-------------------------------------------------
-        Dim Package As New PackageFile(txtPackageFile.Text, True, True, "Translations")
+        Dim Package As New PackageFile(CStr(Me.Invoke(New Func(Of String)(Function() txtPackageFile.Text))), True, True, "Translations")
         Dim TempMessageItems As String = AddBS(My.Computer.FileSystem.SpecialDirectories.Temp) & "MessageItems.xml"
         Dim TempTranslationProjects As String = AddBS(My.Computer.FileSystem.SpecialDirectories.Temp) & "MessageTranslationProject.xml"
         Dim MIStream As New System.IO.FileStream(TempMessageItems, System.IO.FileMode.Create, IO.FileAccess.ReadWrite)
         Dim TPStream As New System.IO.FileStream(TempTranslationProjects, System.IO.FileMode.Create, IO.FileAccess.ReadWrite)
         Dim Current As Integer = 0
 
-        'To translate a package a few changes are needed. But make sure that 
-        'the table we are working with does not have records!
-        SetProgress("Modifying tables for translation...", 0)
-        MessageItems.CurrentDataTable.Columns.Add("msg_new_title", GetType(String))
-        MessageItems.CurrentDataTable.Columns.Add("msg_new_text", GetType(String))
-        MessageItems.CurrentDataTable.Columns.Add("msg_new_complete", GetType(Boolean))
+        Try
+            'To translate a package a few changes are needed. But make sure that 
+            'the table we are working with does not have records!
+            SetProgress("Modifying tables for translation...", 0)
+            'A second export from the complete page finds the columns already added
+            If MessageItems.CurrentDataTable.Columns.Contains("msg_new_title") = False Then
+                MessageItems.CurrentDataTable.Columns.Add("msg_new_title", GetType(String))
+                MessageItems.CurrentDataTable.Columns.Add("msg_new_text", GetType(String))
+                MessageItems.CurrentDataTable.Columns.Add("msg_new_complete", GetType(Boolean))
+            End If
 
-        'Set the values to empty strings
-        If MessageItems.MoveFirst = True Then
-            Do
-                MessageItems.Item("msg_new_title") = ""
-                MessageItems.Item("msg_new_text") = ""
-                MessageItems.Item("msg_new_complete") = False
+            'Set the values to empty strings
+            If MessageItems.MoveFirst = True Then
+                Do
+                    MessageItems.Item("msg_new_title") = ""
+                    MessageItems.Item("msg_new_text") = ""
+                    MessageItems.Item("msg_new_complete") = False
 
-                Current += 1
-                SetProgress("Initializing keys for export...", Math.Ceiling(Current / MessageItems.Count * 100))
-            Loop While MessageItems.MoveNext = True
+                    Current += 1
+                    SetProgress("Initializing keys for export...", Math.Ceiling(Current / MessageItems.Count * 100))
+                Loop While MessageItems.MoveNext = True
 
-            'Accept the changes
-            MessageItems.CurrentDataTable.AcceptChanges()
-        End If
+                'Accept the changes
+                MessageItems.CurrentDataTable.AcceptChanges()
+            End If
 
-        'Write the message items table to a stream for the package
-        SetProgress("Adding message items package, please wait...", 100)
-        MessageItems.CurrentDataTable.WriteXml(MIStream, Data.XmlWriteMode.WriteSchema, True)
-        MIStream.Close()
+            'Write the message items table to a stream for the package
+            SetProgress("Adding message items package, please wait...", 100)
+            MessageItems.CurrentDataTable.WriteXml(MIStream, Data.XmlWriteMode.WriteSchema, True)
+            MIStream.Close()
 
-        'Write the translation project table
-        SetProgress("Adding translation items package, please wait...", 100)
-        MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTP", GetType(Boolean))
-        MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPServer", GetType(String))
-        MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPUser", GetType(String))
-        MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPPassword", GetType(String))
-        MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPFromAddress", GetType(String))
-        MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPToAddress", GetType(String))
-        MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPPort", GetType(Integer))
-        MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPSSL", GetType(Boolean))
+            'Write the translation project table
+            SetProgress("Adding translation items package, please wait...", 100)
+            If MessageTranslationProjects.CurrentDataTable.Columns.Contains("mtp_SMTP") = False Then
+                MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTP", GetType(Boolean))
+                MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPServer", GetType(String))
+                MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPUser", GetType(String))
+                MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPPassword", GetType(String))
+                MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPFromAddress", GetType(String))
+                MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPToAddress", GetType(String))
+                MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPPort", GetType(Integer))
+                MessageTranslationProjects.CurrentDataTable.Columns.Add("mtp_SMTPSSL", GetType(Boolean))
+            End If
 
-        Dim dRow As DataRow = MessageTranslationProjects.CurrentRow
-        dRow("mtp_SMTP") = chkSMTP.Checked
-        dRow("mtp_SMTPServer") = txtSMTPServer.Text
-        dRow("mtp_SMTPUser") = txtSMTPUser.Text
-        dRow("mtp_SMTPPassword") = _3DES.Encrypt(txtSMTPPassword.Text)
-        dRow("mtp_SMTPFromAddress") = txtFromEmail.Text
-        dRow("mtp_SMTPToAddress") = txtToEmail.Text
-        dRow("mtp_SMTPPort") = txtSMTPPort.Value
-        dRow("mtp_SMTPSSL") = chkSMTPSSL.Checked
+            Dim dRow As DataRow = MessageTranslationProjects.CurrentRow
+            'The settings are read from the controls on the window's own thread
+            Me.Invoke(New MethodInvoker(Sub()
+                                            dRow("mtp_SMTP") = chkSMTP.Checked
+                                            dRow("mtp_SMTPServer") = txtSMTPServer.Text
+                                            dRow("mtp_SMTPUser") = txtSMTPUser.Text
+                                            dRow("mtp_SMTPPassword") = _3DES.Encrypt(txtSMTPPassword.Text)
+                                            dRow("mtp_SMTPFromAddress") = txtFromEmail.Text
+                                            dRow("mtp_SMTPToAddress") = txtToEmail.Text
+                                            dRow("mtp_SMTPPort") = txtSMTPPort.Value
+                                            dRow("mtp_SMTPSSL") = chkSMTPSSL.Checked
+                                        End Sub))
 
-        MessageTranslationProjects.CurrentDataTable.WriteXml(TPStream, Data.XmlWriteMode.WriteSchema, True)
-        TPStream.Close()
+            MessageTranslationProjects.CurrentDataTable.WriteXml(TPStream, Data.XmlWriteMode.WriteSchema, True)
+            TPStream.Close()
 
-        SetProgress("Preparing for package, please wait...", 100)
-        System.Threading.Thread.Sleep(2000)
-        SetProgress("Creating translation package, please wait...", 100)
+            SetProgress("Preparing for package, please wait...", 100)
+            System.Threading.Thread.Sleep(2000)
+            SetProgress("Creating translation package, please wait...", 100)
 
 
-        'Export the message translation project table
-        Package.AddFile(TempTranslationProjects)
-        Package.AddFile(TempMessageItems)
+            'Export the message translation project table
+            Package.AddFile(TempTranslationProjects)
+            Package.AddFile(TempMessageItems)
 
-        SetProgress("Export complete...", 100)
-        System.Threading.Thread.Sleep(2000)
-        Package.Close()
+            SetProgress("Export complete...", 100)
+            System.Threading.Thread.Sleep(2000)
+            Package.Close()
+        Finally
+            MIStream.Close()
+            TPStream.Close()
+            Package.Close()
+        End Try
 
     End Sub
 

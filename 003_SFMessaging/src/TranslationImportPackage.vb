@@ -76,12 +76,15 @@ Public Class TranslationImportPackage
     End Sub
 
     ''' <summary>
-    ''' Runs on the UI thread. It re-enables Cancel as Close, which FinishClicked disabled.
+    ''' Runs on the UI thread. It re-enables Cancel as Close, which FinishClicked disabled. A failed
+    ''' import, whose error BeginImport has shown, stays on the importing page.
     ''' </summary>
     Private Sub bwWork_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWork.RunWorkerCompleted
         WizardControl1.CancelButtonSettings.ButtonText = "&Close"
         WizardControl1.SetNavigationButtonStatus(MicroFour.StrataFrame.UI.WizardNavigationButtons.Cancel, MicroFour.StrataFrame.UI.WizardNavigationButtonStatus.Normal)
-        WizardControl1.SetActivePage(PageComplete)
+        If e.Error Is Nothing Then
+            WizardControl1.SetActivePage(PageComplete)
+        End If
     End Sub
 
     Private Sub PageExporting_PageActivated(ByVal e As MicroFour.StrataFrame.UI.Windows.Forms.PageEventArgs) Handles PageExporting.PageActivated
@@ -153,9 +156,11 @@ Public Class TranslationImportPackage
             SetProgress("Formatting import results...", 100)
             ' Keeps the last message visible for two seconds before the complete page appears.
             Thread.Sleep(2000)
-            MessageItemsForTranslations.ClosePackage()
         Catch ex As Exception
             MicroFour.StrataFrame.Application.StrataFrameApplication.ShowRedExceptionDialog(ex)
+            Throw
+        Finally
+            MessageItemsForTranslations.ClosePackage()
         End Try
 
     End Sub

@@ -161,7 +161,13 @@ Namespace MicroFour.StrataFrame.IO.Compression
 
         ''' <summary>Reads an existing package.</summary>
         Public Sub New(ByVal path As String)
-            _Archive = New System.IO.Compression.ZipArchive(System.IO.File.OpenRead(path), System.IO.Compression.ZipArchiveMode.Read)
+            Dim stream = System.IO.File.OpenRead(path)
+            Try
+                _Archive = New System.IO.Compression.ZipArchive(stream, System.IO.Compression.ZipArchiveMode.Read)
+            Catch
+                stream.Dispose()
+                Throw
+            End Try
         End Sub
 
         ''' <summary>Writes each file of the package into the folder, under its own name.</summary>
