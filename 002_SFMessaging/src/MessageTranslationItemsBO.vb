@@ -435,7 +435,7 @@ Public Class MessageTranslationItemsBO
 		End Function
 
 		Public Overrides Sub SetValue(ByVal component As Object, ByVal Value As Object)
-			DirectCast(component, MessageTranslationItemsBO).mti_created = CDate((Value))
+			DirectCast(component, MessageTranslationItemsBO).mti_created = CDate(Value)
 		End Sub
 
 		Public Overrides ReadOnly Property PropertyType() As System.Type

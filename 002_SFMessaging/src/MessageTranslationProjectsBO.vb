@@ -45,16 +45,16 @@ Public Class MessageTranslationProjectsBO
     'Otherwise, make sure it does not get changed
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub InitializeComponent()
-        Dim _mtp_pk As New MicroFour.StrataFrame.Business.RequiredField()
+        Dim _mtp_prj_pk As New MicroFour.StrataFrame.Business.RequiredField()
         Dim _mtp_title As New MicroFour.StrataFrame.Business.RequiredField()
         Dim _mtp_fromcodepage As New MicroFour.StrataFrame.Business.RequiredField()
         Dim _mtp_tocodepage As New MicroFour.StrataFrame.Business.RequiredField()
         
         '
-        '_mtp_pk
+        '_mtp_prj_pk
         '
-        _mtp_pk.FieldName = "mtp_prj_pk"
-        _mtp_pk.FieldType = System.Data.SqlDbType.Int
+        _mtp_prj_pk.FieldName = "mtp_prj_pk"
+        _mtp_prj_pk.FieldType = System.Data.SqlDbType.Int
         '
         '_mtp_title
         '
@@ -70,7 +70,7 @@ Public Class MessageTranslationProjectsBO
         '
         _mtp_tocodepage.FieldName = "mtp_tocodepage"
         _mtp_tocodepage.FieldType = System.Data.SqlDbType.Int
-        Me.RequiredFields.AddRange(New MicroFour.StrataFrame.Business.RequiredField() {_mtp_pk, _mtp_title, _mtp_fromcodepage, _mtp_tocodepage})
+        Me.RequiredFields.AddRange(New MicroFour.StrataFrame.Business.RequiredField() {_mtp_prj_pk, _mtp_title, _mtp_fromcodepage, _mtp_tocodepage})
         'NOTE: The following procedure is required by the Component Designer
         'It can be modified using the Component Designer.  Do not modify it
         'using the code editor.
