@@ -1566,10 +1566,10 @@ Public Class MessageItemsBO
     End Function
 
     ''' <summary>
-    ''' Counts other Normal-type rows with this event ID and language. Unlike GetKeyCount, the scope
+    ''' Counts other Message-type rows with this event ID and language. Unlike GetKeyCount, the scope
     ''' is always the common repository project plus this record's project, even when this record is
     ''' in the common repository, where both arms of the OR name the same project. Rows of other
-    ''' types never count, so a non-Normal item may hold the same number. Every value placed in the
+    ''' types never count, so a text value may hold the same number. Every value placed in the
     ''' SQL text here is an Integer.
     ''' </summary>
     Public Function GetEventIDCount(ByVal EventID As Integer, ByVal Language As Integer) As Integer
@@ -1580,7 +1580,7 @@ Public Class MessageItemsBO
         oMPBO.Dispose()
 
         sSQL = "SELECT Count(*) FROM MessageItems WHERE msg_pk != " & Me.msg_pk.ToString
-        sSQL &= " AND msg_type=" & CInt(MessageItemType.Normal).ToString & " AND (msg_prj_pk = " & CStr(iCommonMessagesProjectID) & " OR "
+        sSQL &= " AND msg_type=" & CInt(MessageItemType.Message).ToString & " AND (msg_prj_pk = " & CStr(iCommonMessagesProjectID) & " OR "
         sSQL &= "msg_prj_pk =" & Me.msg_prj_pk.ToString & ") AND "
         sSQL &= "msg_event=" & EventID.ToString & " AND "
         sSQL &= "msg_language=" & Language.ToString
@@ -1621,7 +1621,7 @@ Public Class MessageItemsBO
 
     ''' <summary>
     ''' Runs for the current row during rule checking. The key rule applies to every message type;
-    ''' the event-ID and custom-button rules apply only to Normal items.
+    ''' the event-ID and custom-button rules apply only to messages.
     ''' </summary>
     Private Sub MessageItemsBO_CheckRulesOnCurrentRow(ByVal e As MicroFour.StrataFrame.Business.CheckRulesEventArgs) Handles Me.CheckRulesOnCurrentRow
 
@@ -1630,16 +1630,16 @@ Public Class MessageItemsBO
             AddBrokenRule("msg_key", "A key with this name already exists.")
         End If
 
-        If msg_type = MessageItemType.Normal Then
+        If msg_type = MessageItemType.Message Then
 
             ' Zero counts as no event ID. SetDefaultValues does not assign msg_event, so a new
-            ' Normal item needs one set, for example from GetNextEventID.
+            ' message needs one set, for example from GetNextEventID.
             If msg_event = 0 Then
                 AddBrokenRule("msg_event", "Event ID is a required field.")
             End If
 
             ' This check also runs when the ID is 0, so a missing ID can be reported as a
-            ' duplicate as well if other Normal rows hold 0. Both messages then land on msg_event.
+            ' duplicate as well if other message rows hold 0. Both messages then land on msg_event.
             If Me.GetEventIDCount > 0 Then
                 AddBrokenRule("msg_event", "An event ID with this value already exists.")
             End If
@@ -1662,8 +1662,8 @@ Public Class MessageItemsBO
     ''' <summary>
     ''' Defaults for a new record. Created and modified each take local time from a separate Now
     ''' call, so they can differ slightly. msg_key, msg_text, msg_event, msg_type and msg_prj_pk are
-    ''' left to the caller. The first two are required fields, and msg_event is required for Normal
-    ''' items.
+    ''' left to the caller. The first two are required fields, and msg_event is required for
+    ''' messages.
     ''' </summary>
     Private Sub MessageItemsBO_SetDefaultValues() Handles Me.SetDefaultValues
         msg_created = System.DateTime.Now

@@ -101,7 +101,7 @@ Public Class MessageEditorDialog
                 dt = Me.MessageItems.GetDistinctApplicationTitles(_ProjectPK, MessageItemType.Message)
 
             Case tvMessageType.AllTextStrings, tvMessageType.TextStringsByLanguage
-                dt = Me.MessageItems.GetDistinctApplicationTitles(_ProjectPK, MessageItemType.TextString)
+                dt = Me.MessageItems.GetDistinctApplicationTitles(_ProjectPK, MessageItemType.Text)
 
         End Select
 
@@ -672,7 +672,7 @@ Public Class MessageEditorDialog
                 e.Parameters(1).Value = MessageItemType.Message
 
             Case tvMessageType.AllTextStrings, tvMessageType.TextStringsByLanguage
-                e.Parameters(1).Value = MessageItemType.TextString
+                e.Parameters(1).Value = MessageItemType.Text
 
         End Select
 
@@ -886,7 +886,7 @@ Public Class MessageEditorDialog
         tv.SelectedImageKey = "text.png"
 
         '-- Set the item type
-        tv.Tag = MessageItemType.TextString
+        tv.Tag = MessageItemType.Text
 
         '-- Setup tvMessageItem
         tvData.ItemType = tvMessageType.AllTextStrings

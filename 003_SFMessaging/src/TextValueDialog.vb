@@ -22,7 +22,7 @@ Public Class TextValueDialog
             ' These fields go on the new row that Add creates, so they must follow it.
             MessageItems.msg_prj_pk = ProjectPK
             MessageItems.msg_language = CodePage
-            MessageItems.msg_type = MicroFour.StrataFrame.Messaging.MessageItemType.ApplicationText
+            MessageItems.msg_type = MicroFour.StrataFrame.Messaging.MessageItemType.Text
         Else
             MessageItems.FillByPrimaryKey(MessageItemPK)
             Me.Edit()
@@ -58,7 +58,7 @@ Public Class TextValueDialog
         ' Parameter order follows the MethodToExecute signature on cboTitle: project key first,
         ' then message type.
         e.Parameters(0).Value = _ProjectPK
-        e.Parameters(1).Value = MicroFour.StrataFrame.Messaging.MessageItemType.ApplicationText
+        e.Parameters(1).Value = MicroFour.StrataFrame.Messaging.MessageItemType.Text
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, _

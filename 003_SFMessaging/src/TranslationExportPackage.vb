@@ -193,11 +193,11 @@ Public Class TranslationExportPackage
         tdProject.Items.Item("ProjectTitle").Value = Me.MessageTranslationProjects.mtp_title
 
         'Set the number of message items in the project
-        MessageItems.Filter = "msg_type=" & CInt(MessageType.MessageItem).ToString
+        MessageItems.Filter = "msg_type=" & CInt(MessageItemType.Message).ToString
         tdProject.Items.Item("MessageItems").Value = MessageItems.Count.ToString("n0")
 
         '...and the number of text values
-        MessageItems.Filter = "msg_type=" & CInt(MessageType.TextValue).ToString
+        MessageItems.Filter = "msg_type=" & CInt(MessageItemType.Text).ToString
         tdProject.Items.Item("TextValueItems").Value = MessageItems.Count.ToString("n0")
 
         'Set the filter back to empty

@@ -134,7 +134,7 @@ Public Class TranslationImportPackage
                             MessageItems.msg_language = .LanguageToLocaleID
                             ' Only subject items take the new title; other items keep the title
                             ' copied from the package row.
-                            If .msg_type = MicroFour.StrataFrame.Messaging.MessageItemType.SubjectMessageItem Then
+                            If .msg_type = MicroFour.StrataFrame.Messaging.MessageItemType.Message Then
                                 MessageItems.msg_title = .msg_new_title
                             End If
                             MessageItems.msg_text = .msg_new_text

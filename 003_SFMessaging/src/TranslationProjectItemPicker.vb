@@ -151,9 +151,9 @@ Public Class TranslationProjectItemPicker
     ' language.
     e.Parameters(0).Value = _MessageProjectPK
     If cmdMessages.Checked Then
-      e.Parameters(1).Value = MessageItemType.TranslatableMessages
+      e.Parameters(1).Value = MessageItemType.Message
     Else
-      e.Parameters(1).Value = MessageItemType.TranslatableTextValues
+      e.Parameters(1).Value = MessageItemType.Text
     End If
     e.Parameters(2).Value = _Language
 
@@ -165,7 +165,7 @@ Public Class TranslationProjectItemPicker
 
     e.UseGroup = True
 
-    If bo.msg_type = MessageItemType.TranslatableMessages Then
+    If bo.msg_type = MessageItemType.Message Then
       e.ImageKey = "message.png"
       ' Message text is stored as RTF and is passed through the rich text box to get plain text,
       ' e.g. 350 characters of text shows as its first 200.
@@ -216,7 +216,7 @@ Public Class TranslationProjectItemPicker
 
     ' The button for the other item type is disabled, so the type passed in stays fixed for this
     ' dialog.
-    If MessageType = MessageItemType.TranslatableMessages Then
+    If MessageType = MessageItemType.Message Then
       cmdMessages.Checked = True
       cmdTextValues.Checked = False
       cmdTextValues.Enabled = False

@@ -5,24 +5,10 @@ Imports System.Globalization
 
 Namespace MicroFour.StrataFrame.Messaging
 
-    ''' <summary>
-    ''' The stored msg_type: 1 for messages, 2 for text values, under the names the code uses. The
-    ''' order makes ToString give Message and Text (names of equal value are found by binary search).
-    ''' </summary>
+    ''' <summary>The stored msg_type: 1 for messages, 2 for text values.</summary>
     Public Enum MessageItemType
-        Normal = 1
-        SubjectMessageItem = 1
-        TranslatableMessages = 1
         Message = 1
-        ApplicationText = 2
         Text = 2
-        TextString = 2
-        TranslatableTextValues = 2
-    End Enum
-
-    Public Enum MessageType
-        MessageItem = 1
-        TextValue = 2
     End Enum
 
     Public Enum MessageFunction
