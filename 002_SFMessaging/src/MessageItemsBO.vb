@@ -1556,7 +1556,7 @@ Public Class MessageItemsBO
 
             ' Count(*) always returns one row, so the scalar is never NULL and the cast to Integer
             ' holds.
-            Return CType(ExecuteScalar(CType(oCommand, DbCommand)), Integer)
+            Return CType(ExecuteScalar(oCommand), Integer)
 
         End With
     End Function
