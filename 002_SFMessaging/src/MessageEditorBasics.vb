@@ -328,20 +328,20 @@ Public NotInheritable Class MessageEditorBasics
     Public Shared Function ConvertLanguageArray(ByRef Languages() As String) As Integer()
 
         Dim i As Integer
-        Dim ArrayXLate() As Integer = New Integer() {}
+        Dim LanguageCodes() As Integer = New Integer() {}
 
         ' When the input is empty, ReDim to -1 gives a zero-length array and the loop is
         ' skipped.
-        ReDim ArrayXLate(Languages.Length - 1)
+        ReDim LanguageCodes(Languages.Length - 1)
         For i = 0 To Languages.Length - 1
 
             ' Integer.Parse throws on text that is not numeric or is outside the Integer
             ' range, and nothing here catches it. So one bad entry fails the whole conversion.
-            ArrayXLate(i) = Integer.Parse(Languages(i))
+            LanguageCodes(i) = Integer.Parse(Languages(i))
 
         Next
 
-        Return ArrayXLate
+        Return LanguageCodes
 
     End Function
 

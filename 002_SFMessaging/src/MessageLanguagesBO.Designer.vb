@@ -41,10 +41,10 @@ Partial Public Class MessageLanguagesBO
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub InitializeComponent()
         Dim rel As New BusinessParentRelationship
-        Dim r04 As New RequiredField
-        Dim r05 As New RequiredField
-        Dim r06 As New RequiredField
-        Dim r07 As New RequiredField
+        Dim field_lng_yes As New RequiredField
+        Dim field_lng_no As New RequiredField
+        Dim field_lng_retry As New RequiredField
+        Dim field_lng_cancel As New RequiredField
 
         'Establish parent/child relationship
         rel.ForeignKeyField = New String() {"lng_prj_pk"}
@@ -52,19 +52,19 @@ Partial Public Class MessageLanguagesBO
         rel.ParentPrimaryKeyField = New String() {"prj_pk"}
         ParentRelationship = rel
 
-        r04.FieldName = "lng_yes"
-        r04.FieldType = System.Data.SqlDbType.Text
+        field_lng_yes.FieldName = "lng_yes"
+        field_lng_yes.FieldType = System.Data.SqlDbType.Text
 
-        r05.FieldName = "lng_no"
-        r05.FieldType = System.Data.SqlDbType.Text
+        field_lng_no.FieldName = "lng_no"
+        field_lng_no.FieldType = System.Data.SqlDbType.Text
 
-        r06.FieldName = "lng_retry"
-        r06.FieldType = System.Data.SqlDbType.Text
+        field_lng_retry.FieldName = "lng_retry"
+        field_lng_retry.FieldType = System.Data.SqlDbType.Text
 
-        r07.FieldName = "lng_cancel"
-        r07.FieldType = System.Data.SqlDbType.Text
+        field_lng_cancel.FieldName = "lng_cancel"
+        field_lng_cancel.FieldType = System.Data.SqlDbType.Text
 
-        RequiredFields.AddRange(New RequiredField() {r04, r05, r06, r07})
+        RequiredFields.AddRange(New RequiredField() {field_lng_yes, field_lng_no, field_lng_retry, field_lng_cancel})
 
     End Sub
 
