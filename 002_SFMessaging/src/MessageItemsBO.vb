@@ -1489,13 +1489,15 @@ Public Class MessageItemsBO
     Public Shared Function GetItemTotalsByProject(ByVal MessageProjectPK As Integer) As DataTable
         Using items As New MessageItemsBO
             Dim cmd As New SqlCommand("SELECT " & _
-                "COUNT(DISTINCT CASE WHEN msg_type = 1 THEN msg_key END) AS UniqueMessageCount, " & _
-                "COALESCE(SUM(CASE WHEN msg_type = 1 THEN 1 ELSE 0 END), 0) AS TotalMessageCount, " & _
-                "COUNT(DISTINCT CASE WHEN msg_type = 2 THEN msg_key END) AS UniqueTextValueCount, " & _
-                "COALESCE(SUM(CASE WHEN msg_type = 2 THEN 1 ELSE 0 END), 0) AS TotalTextValueCount, " & _
+                "COUNT(DISTINCT CASE WHEN msg_type = @message THEN msg_key END) AS UniqueMessageCount, " & _
+                "COALESCE(SUM(CASE WHEN msg_type = @message THEN 1 ELSE 0 END), 0) AS TotalMessageCount, " & _
+                "COUNT(DISTINCT CASE WHEN msg_type = @text THEN msg_key END) AS UniqueTextValueCount, " & _
+                "COALESCE(SUM(CASE WHEN msg_type = @text THEN 1 ELSE 0 END), 0) AS TotalTextValueCount, " & _
                 "COUNT(DISTINCT msg_key) AS UniqueKeyCount, COUNT(*) AS TotalKeyCount " & _
                 "FROM " & items.TableNameAndSchema & " WHERE msg_prj_pk = @msg_prj_pk")
             cmd.Parameters.Add("@msg_prj_pk", SqlDbType.Int).Value = MessageProjectPK
+            cmd.Parameters.Add("@message", SqlDbType.Int).Value = CInt(MessageItemType.Message)
+            cmd.Parameters.Add("@text", SqlDbType.Int).Value = CInt(MessageItemType.Text)
             Return items.GetDataTable(cmd)
         End Using
     End Function
