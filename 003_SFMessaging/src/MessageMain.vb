@@ -91,15 +91,15 @@ Public Class MessageMain
         Next
 
         ' a form doesn't exist so create a new one.
-        Dim mi As New MessageEditor(ProjectPk)
+        Dim editor As New MessageEditor(ProjectPk)
         ' MdiParent has to be set before Show so the editor opens inside the main window.
-        mi.MdiParent = Me
+        editor.MdiParent = Me
 
         ' see if this is a new window to add.  If so then add, otherwise just wait until after display.
         If clsProjects.GetCommonRepositoryPrimaryKey <> ProjectPk Then
 
             ' add the handlers to the new form and add it to the toolbox.
-            Call AddFormHandlers(mi)
+            Call AddFormHandlers(editor)
             ' The common repository gets neither a closing handler nor an open windows link, so
             ' only project editors appear in that list and remove themselves when they close.
             Call AddFormToLinkMenu(ProjectPk)
@@ -107,9 +107,9 @@ Public Class MessageMain
         End If
         clsProjects.Dispose()
 
-        mi.Show()
+        editor.Show()
         ' This runs after Show, once the editor is displayed inside the MDI client.
-        mi.UpdateSizeAndPosition()
+        editor.UpdateSizeAndPosition()
 
 
     End Sub
@@ -127,10 +127,9 @@ Public Class MessageMain
         Const _RegistryKeyLocation As String = "SOFTWARE\MicroFour\Messaging"
 
         ' see whether a form state has been saved already
-        Dim formSizeFound As Boolean = True
-        ' The window is maximized only when no SF_FormState value exists under this key, so
-        ' formSizeFound is true when that value is absent. The path matches the form's
-        ' RegistryRepositoryKey.
+        Dim formStateMissing As Boolean = True
+        ' The window is maximized only when no SF_FormState value exists under this key. The path
+        ' matches the form's RegistryRepositoryKey.
         Dim formKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey(_RegistryKeyLocation, False)
         If formKey IsNot Nothing Then
 
@@ -140,13 +139,13 @@ Public Class MessageMain
 
             For Each vname As String In valueNames
 
-                If vname.Equals("SF_FormState", StringComparison.OrdinalIgnoreCase) Then formSizeFound = False
+                If vname.Equals("SF_FormState", StringComparison.OrdinalIgnoreCase) Then formStateMissing = False
 
             Next
 
         End If
 
-        If formSizeFound Then
+        If formStateMissing Then
             Me.WindowState = FormWindowState.Maximized
         End If
 
@@ -169,12 +168,12 @@ Public Class MessageMain
     Private Sub ShowForm(ByVal FormType As System.Type)
 
         ' create an instance of the form using the type passed in.
-        Dim TargetForm As Object = Activator.CreateInstance(FormType)
+        Dim TargetForm As Form = CType(Activator.CreateInstance(FormType), Form)
 
         ' show the form as a modal dialog
-        CType(TargetForm, Form).ShowDialog()
-        CType(TargetForm, Form).Close()
-        CType(TargetForm, Form).Dispose()
+        TargetForm.ShowDialog()
+        TargetForm.Close()
+        TargetForm.Dispose()
 
     End Sub
 
