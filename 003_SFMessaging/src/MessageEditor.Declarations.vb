@@ -101,12 +101,12 @@ Partial Public Class MessageEditor
         Dim areOtherLangsRenamed As Boolean = False
         Select Case selectedNodeDetail.ItemType
             Case NodeDetailType.Category
-                ' Children with msg_type 1 hold the category name in msg_Category; all others hold
-                ' it in msg_title.
+                ' Message children hold the category name in msg_Category; all others hold it in
+                ' msg_title.
                 For Each childNode As TreeNode In e.Node.Nodes
                     oChildDetail = DirectCast(childNode.Tag, NodeDetail)
                     If MessageItems.SeekToPrimaryKey(oChildDetail.Primarykey) Then
-                        If MessageItems.msg_type = 1 Then
+                        If MessageItems.msg_type = MessageItemType.Message Then
                             MessageItems.msg_Category = e.Label
                         Else
                             MessageItems.msg_title = e.Label

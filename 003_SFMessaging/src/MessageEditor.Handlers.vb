@@ -39,9 +39,9 @@ Partial Public Class MessageEditor
 
         ' The user dictionary file sits in the folder of the executing assembly, so words users
         ' add are kept there.
-        Dim au As String = AddBS(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location))
-        au &= "LocalizationUserDictionary.dic"
-        rapidSpellAsYouType1.UserDictionaryFile = au
+        Dim userDictionaryFile As String = AddBS(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location))
+        userDictionaryFile &= "LocalizationUserDictionary.dic"
+        rapidSpellAsYouType1.UserDictionaryFile = userDictionaryFile
         ' Spell checking as you type covers only the message text and data boxes.
         rapidSpellAsYouType1.TextComponents = New Keyoti.RapidSpell.IAYTTextBox() {txtMessage, txtData}
 
@@ -116,18 +116,18 @@ Partial Public Class MessageEditor
         e.Parameters(1).Value = BusinessCloneDataType.List
     End Sub
     Private Sub lstSearchResults_RowPopulating(ByVal e As RowPopulatingEventArgs) Handles lstSearchResults.RowPopulating
-        Dim c As MessagingSearchBO = CType(e.BusinessObject, MessagingSearchBO)
+        Dim searchResult As MessagingSearchBO = CType(e.BusinessObject, MessagingSearchBO)
 
         ' Text items are stored as plain text. All other result types hold RTF and are flattened
         ' before display.
-        If c.search_Type = MessagingSearchType.TextItem Then
-            e.Values.ItemByColumnIndex(2).DisplayValue = c.search_Text
+        If searchResult.search_Type = MessagingSearchType.TextItem Then
+            e.Values.ItemByColumnIndex(2).DisplayValue = searchResult.search_Text
         Else
-            e.Values.ItemByColumnIndex(2).DisplayValue = RtfToText(c.search_Text)
+            e.Values.ItemByColumnIndex(2).DisplayValue = RtfToText(searchResult.search_Text)
         End If
 
-        e.Values.ItemByColumnIndex(3).DisplayValue = MessagingBasics.GetLanguageDisplayName(c.search_Language)
-        Select Case c.search_Type
+        e.Values.ItemByColumnIndex(3).DisplayValue = MessagingBasics.GetLanguageDisplayName(searchResult.search_Language)
+        Select Case searchResult.search_Type
             Case MessagingSearchType.Message
                 e.ImageKey = "rtf"
             Case MessagingSearchType.TextItem
@@ -135,8 +135,6 @@ Partial Public Class MessageEditor
             Case Else
                 e.ImageKey = "text"
         End Select
-
-        c = Nothing
 
 
     End Sub

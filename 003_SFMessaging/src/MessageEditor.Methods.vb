@@ -16,7 +16,7 @@ Partial Class MessageEditor
         currPos = 0
         ' maxItem holds the row count. It drives both the "n of m" progress text and the zero
         ' check that decides whether anything is saved.
-        maxItem = msgItems.Count.ToString
+        maxItem = msgItems.Count
         For Each msgItem In msgItems.GetEnumerable()
             currPos += 1
             MyWaitWindow.Message = "Copying item " & currPos.ToString("n0") & " of " & maxItem.ToString("n0")
@@ -261,9 +261,8 @@ Partial Class MessageEditor
 
         ' Expects at least one selected search result.
         If MessagingSearch.Seek("search_PrimaryKey=" & CInt(lstSearchResults.SelectedItems(0).Tag).ToString) = True Then
-            ' Type 1 opens a message node, as msg_type=1 does in the message tree; any other type
-            ' opens a text item.
-            If MessagingSearch.search_Type = 1 Then
+            ' A message result opens a message node; any other type opens a text item.
+            If MessagingSearch.search_Type = MessagingSearchType.Message Then
                 [goTo] = New NodeDetail(MessagingSearch.search_PrimaryKey, NodeDetailType.MessageItem)
             Else
                 [goTo] = New NodeDetail(MessagingSearch.search_PrimaryKey, NodeDetailType.TextItem)
@@ -375,9 +374,9 @@ Partial Class MessageEditor
                                         NodeDetailType.LanguageFolder, msgLanguage.lng_codepage)
             End If
 
-            ' The filter keeps only type 1 rows, the messages, of this language. The filter and
-            ' sort are cleared after each language.
-            MessageItems.CurrentDataTable.DefaultView.RowFilter = "msg_language=" & msgLanguage.lng_codepage.ToString & " AND msg_type=1"
+            ' The filter keeps only the messages of this language. The filter and sort are cleared
+            ' after each language.
+            MessageItems.CurrentDataTable.DefaultView.RowFilter = "msg_language=" & msgLanguage.lng_codepage.ToString & " AND msg_type=" & CInt(MessageItemType.Message).ToString
             MessageItems.CurrentDataTable.DefaultView.Sort = "msg_Category, msg_Event, msg_Key"
             For Each msgItem As MessageItemsBO In MessageItems.GetEnumerable()
                 If String.IsNullOrEmpty(msgItem.msg_Category) Then
@@ -439,8 +438,8 @@ Partial Class MessageEditor
                                         NodeDetailType.LanguageFolder, msgLanguage.lng_codepage)
             End If
 
-            ' Type 2 rows are the text values, grouped by title rather than by category.
-            MessageItems.CurrentDataTable.DefaultView.RowFilter = "msg_language=" & msgLanguage.lng_codepage.ToString & " AND msg_type=2"
+            ' Text values are grouped by title rather than by category.
+            MessageItems.CurrentDataTable.DefaultView.RowFilter = "msg_language=" & msgLanguage.lng_codepage.ToString & " AND msg_type=" & CInt(MessageItemType.Text).ToString
             MessageItems.CurrentDataTable.DefaultView.Sort = "msg_Title, msg_Key"
             For Each msgItem As MessageItemsBO In MessageItems.GetEnumerable()
                 If String.IsNullOrEmpty(msgItem.msg_title) Then
