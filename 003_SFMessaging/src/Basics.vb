@@ -33,108 +33,108 @@ Public NotInheritable Class Basics
     ''' generic language icon.
     ''' </summary>
     Public Shared Function GetFlagIconByLocaleId(ByVal localeId As Integer, ByVal applyDefaultIndicator As Boolean) As Drawing.Image
-        Dim dottedImg As System.Drawing.Image
+        Dim flagImage As System.Drawing.Image
         Select Case localeId
             Case 1046
                 'language: portuguese
                 'cuontry: Brazil
-                dottedImg = My.Resources.Flag_Brazil_16
+                flagImage = My.Resources.Flag_Brazil_16
             Case 2058
                 'language: spanish
                 'country: mexico
-                dottedImg = My.Resources.Flag_Mexico_16
+                flagImage = My.Resources.Flag_Mexico_16
             Case 3084
                 'language: english/french
                 'country: canada
-                dottedImg = My.Resources.Flag_Canada_16
+                flagImage = My.Resources.Flag_Canada_16
             Case 1036
                 'language: french
                 'country: france
-                dottedImg = My.Resources.Flag_France_16
+                flagImage = My.Resources.Flag_France_16
             Case 6153
                 'language: english
                 'country: ireland
-                dottedImg = My.Resources.Flag_Ireland_16
+                flagImage = My.Resources.Flag_Ireland_16
             Case 2057
                 'language: english
                 'country: unitedKingdom
-                dottedImg = My.Resources.Flag_Great_Britain_16
+                flagImage = My.Resources.Flag_Great_Britain_16
             Case 1031
                 'language: german
                 'country: germany
-                dottedImg = My.Resources.Flag_Germany_16
+                flagImage = My.Resources.Flag_Germany_16
             Case 1029
                 'language: czech
                 'country: czech republic
-                dottedImg = My.Resources.flag_czech_republic_16
+                flagImage = My.Resources.flag_czech_republic_16
             Case 1030
                 'language: danish
                 'country: denmark
-                dottedImg = My.Resources.flag_denmark_16
+                flagImage = My.Resources.flag_denmark_16
             Case 3079
                 'language: german
                 'country: austria
-                dottedImg = My.Resources.Flag_Austria_16
+                flagImage = My.Resources.Flag_Austria_16
             Case 1032
                 'language: greek
                 'country: greece
-                dottedImg = My.Resources.flag_greece_16
+                flagImage = My.Resources.flag_greece_16
             Case 1040
                 'language: italian
                 'country: italy
-                dottedImg = My.Resources.flag_italy_16
+                flagImage = My.Resources.flag_italy_16
             Case 1043
                 'language: dutch
                 'country: netherlands
-                dottedImg = My.Resources.flag_netherlands_16
+                flagImage = My.Resources.flag_netherlands_16
             Case 2067
                 'language: dutch
                 'country: belgium
-                dottedImg = My.Resources.flag_belgium_16
+                flagImage = My.Resources.flag_belgium_16
             Case 2070
                 'language: portuguese
                 'country: portugal
-                dottedImg = My.Resources.flag_portugal_16
+                flagImage = My.Resources.flag_portugal_16
             Case 1049
                 'language: russian
                 'country: russia
-                dottedImg = My.Resources.flag_russia_16
+                flagImage = My.Resources.flag_russia_16
             Case 3082
                 'language: spanish
                 'country: spain
-                dottedImg = My.Resources.flag_spain_16
+                flagImage = My.Resources.flag_spain_16
             Case 11274
                 'language: spanish
                 'country: argentina
-                dottedImg = My.Resources.flag_argentina_16
+                flagImage = My.Resources.flag_argentina_16
             Case 2052
                 'language: chinese
                 'country: china
-                dottedImg = My.Resources.flag_china_16
+                flagImage = My.Resources.flag_china_16
             Case 3076
                 'language: chinese
                 'country: hong kong
-                dottedImg = My.Resources.flag_hong_kong_16
+                flagImage = My.Resources.flag_hong_kong_16
             Case 1033
                 'language: english
                 'country: united states
-                dottedImg = My.Resources.Flag_USA_16
+                flagImage = My.Resources.Flag_USA_16
             Case Else
                 ' The fallback icon also receives the check overlay when applyDefaultIndicator is
                 ' True.
-                dottedImg = My.Resources.Language_16
+                flagImage = My.Resources.Language_16
         End Select
         'if the caller indicates that we should apply the default locale indicator, draw our check indicator over the icon
         If applyDefaultIndicator Then
             ' The check is drawn onto the image object taken from the resource property, and that
             ' same object is returned.
-            Dim g As Drawing.Graphics = Drawing.Graphics.FromImage(dottedImg)
+            Dim g As Drawing.Graphics = Drawing.Graphics.FromImage(flagImage)
             ' The 6x6 check sits in the bottom-right corner; on a 16x16 icon it is drawn at (10,
             ' 10).
-            g.DrawImage(My.Resources.DefaultIndicatorCheck_6, dottedImg.Width - 6, dottedImg.Height - 6, 6, 6)
+            g.DrawImage(My.Resources.DefaultIndicatorCheck_6, flagImage.Width - 6, flagImage.Height - 6, 6, 6)
             g.Dispose()
         End If
-        Return dottedImg
+        Return flagImage
 
     End Function
 

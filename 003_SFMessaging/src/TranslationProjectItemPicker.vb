@@ -145,7 +145,7 @@ Public Class TranslationProjectItemPicker
 
   End Sub
 
-  Private Sub ListView1_ListPopulating(ByVal e As MicroFour.StrataFrame.UI.ListPopulatingEventArgs) Handles lstItems.ListPopulating
+  Private Sub lstItems_ListPopulating(ByVal e As MicroFour.StrataFrame.UI.ListPopulatingEventArgs) Handles lstItems.ListPopulating
 
     ' The values follow the FillAll signature in MethodToExecute: project key, item type,
     ' language.
@@ -159,7 +159,7 @@ Public Class TranslationProjectItemPicker
 
   End Sub
 
-  Private Sub ListView1_RowPopulating(ByVal e As MicroFour.StrataFrame.UI.Windows.Forms.RowPopulatingEventArgs) Handles lstItems.RowPopulating
+  Private Sub lstItems_RowPopulating(ByVal e As MicroFour.StrataFrame.UI.Windows.Forms.RowPopulatingEventArgs) Handles lstItems.RowPopulating
 
     Dim bo As MessageItemsBO = CType(e.BusinessObject, MessageItemsBO)
 
@@ -192,8 +192,6 @@ Public Class TranslationProjectItemPicker
     Else
       e.Values.ItemByColumnIndex(3).DisplayValue = "No"
     End If
-
-    bo = Nothing
 
   End Sub
 
