@@ -121,9 +121,7 @@ Partial Public Class MessageEditor
                 Finally
                     _IgnoreBrokenRules = False
                 End Try
-                'ReSharper disable AssignNullToNotNullAttribute
                 RetrieveData()
-                'ReSharper restore AssignNullToNotNullAttribute
                 LoadTreeView()
                 pmEditor.SetActivePage(PageNotSelected)
             Case NodeDetailType.MessageItem, NodeDetailType.TextItem

@@ -853,7 +853,6 @@ Public Class MessageEditorDialog
         tv.SelectedImageKey = "Message.png"
 
         '-- Set the item type
-        tv.Tag = MessageItemType.Message
 
         '-- Setup tvMessageItem
         tvData.ItemType = tvMessageType.AllMessages
@@ -886,7 +885,6 @@ Public Class MessageEditorDialog
         tv.SelectedImageKey = "text.png"
 
         '-- Set the item type
-        tv.Tag = MessageItemType.Text
 
         '-- Setup tvMessageItem
         tvData.ItemType = tvMessageType.AllTextStrings
