@@ -372,7 +372,7 @@ Public Class LocalizationRichTextEditor
     End Sub
 
     Private Function ShouldSerializeControlSourceUpdateMode() As Boolean
-        Return _ControlSourceUpdateMode <> 0
+        Return _ControlSourceUpdateMode <> ControlUpdateMode.OnPropertyChanged
     End Function
 
 #End Region

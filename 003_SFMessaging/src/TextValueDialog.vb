@@ -40,7 +40,7 @@ Public Class TextValueDialog
         MicroFour.StrataFrame.Messaging.MessagingBasics.LoadListWithSpecificLanguages(Me.cboLanguage, langlist.ToArray)
     End Sub
 
-    Private Sub TextStringDialog_Activated(ByVal sender As Object, _
+    Private Sub TextValueDialog_Activated(ByVal sender As Object, _
                                            ByVal e As System.EventArgs) Handles MyBase.Activated
         ' Activated fires whenever the form regains focus, so the flag limits initial focus to the
         ' first activation.

@@ -89,8 +89,6 @@ Public Class TranslationProjectEditor
                 _TextValueCount += 1
                 e.ImageIndex = 1
         End Select
-
-        MessageTranslationItemsRow = Nothing
     End Sub
 
     Private Sub ThemedContainer1_BodyHidden() Handles ThemedContainer1.BodyHidden

@@ -62,7 +62,6 @@ Public Class TranslationProjectMaintenance
         'set the group display value.
         e.GroupHeaderText = "Translate To: " & MicroFour.StrataFrame.Messaging.MessagingBasics.GetLanguageDisplayName(currentProject.mtp_tocodepage)
 
-        currentProject = Nothing
 
     End Sub
 
